@@ -45,10 +45,10 @@ Public Structure NoInfo
 End Structure
 ''保留した数などの情報を格納する構造体  SupplyStart Object
 Public Structure supp
-    Dim MarkCheck As Integer        'マークされているかどうを 0=マークされていない 1,2,3,4...?=マークされている
+    Property MarkCheck As Integer        'マークされているかどうを 0=マークされていない 1,2,3,4...?=マークされている
     Dim ShowFLG As Boolean          '何も書かれていないか 
     Dim ShowX As Integer            'ラベルの表示座標
     Dim ShowY As Integer
-    Dim ShowWidth As Integer        '幅
-    Dim ShowHeight As Integer       '長さ
+    Property ShowWidth As Integer        '幅
+    Property ShowHeight As Integer       '長さ
 End Structure

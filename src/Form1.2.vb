@@ -2,6 +2,33 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Paints the nine 3×3 boxes of a 9×9 board into Valueinit.imgPuzz, odd boxes green and even
+    ''' boxes yellow, as PanelReMake_AreaClear fills their cells.
+    ''' </summary>
+    Private Sub Disp9x9RectN()
+
+        Dim dspGra As Graphics                       '表示サーフェス
+        Dim dspBrh As SolidBrush                    'ブラシ
+        Dim dspBrh2 As SolidBrush                   'ブラシ
+        Dim i, j As Integer
+
+        dspGra = Graphics.FromImage(Valueinit.imgPuzz)
+        dspBrh = New SolidBrush(Color.FromArgb(163, 254, 204))
+        dspBrh2 = New SolidBrush(Color.FromArgb(255, 228, 120))
+
+        ' i is the top-left cell of a box and j = i + 20 its bottom-right cell.
+        For Each i In New Integer() {1, 4, 7, 28, 31, 34, 55, 58, 61}
+            j = i + 20
+            dspGra.FillRectangle(If(Valueinit.NPinfo(i).PanelGroup Mod 2 = 1, dspBrh, dspBrh2), Valueinit.NPinfo(i).ShowX, Valueinit.NPinfo(i).ShowY, _
+                                 Valueinit.NPinfo(j).ShowX + Valueinit.NPinfo(j).ShowWidth - Valueinit.NPinfo(i).ShowX, Valueinit.NPinfo(j).ShowY + Valueinit.NPinfo(j).ShowHeight - Valueinit.NPinfo(i).ShowY)
+        Next
+
+        dspBrh.Dispose()
+        dspBrh2.Dispose()
+        dspGra.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Paints a checkerboard of green and yellow bands behind the 4×4 blocks of a 16×16 board. It
     ''' draws into Valueinit.imgPuzz, not into the picture box image.
     ''' </summary>

@@ -875,5 +875,71 @@ Partial Public Class Form1
         End If
         Return ret
     End Function
+    ''' <summary>
+    ''' Shows in each digit label how many of that digit are placed, as "digit: placed/per digit",
+    ''' hides the labels past the board's digit count, and sets pnlCnt to 999 when the board is full.
+    ''' Linked boards count each shared cell once.
+    ''' </summary>
+    Private Sub DispPanelCount(ByRef pnlCnt As Integer)
+        Dim childMax As Integer = retChildMax()
+        Dim tblMax As Integer = childMax * childMax
+        Dim connectFLG As Boolean = (gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6)
+        Dim cellCnt As Integer = 0
+        Dim noCnt(25) As Integer  'noCnt(0) counts the empty cells
+        Dim i As Integer
+
+        If connectFLG = True Then tblMax = 625
+        For i = 1 To tblMax
+            If connectFLG = False OrElse PanelConnectCheck(i) = True Then
+                cellCnt = cellCnt + 1
+                noCnt(NPinfo(i).PanelNo) += 1
+            End If
+        Next i
+        For i = 1 To 25
+            _Label(i - 1).Visible = (i <= childMax)
+            _Label(i - 1).Text = i & ": " & noCnt(i) & "/" & (cellCnt \ childMax)
+        Next i
+        If noCnt(0) = 0 Then
+            pnlCnt = 999
+        End If
+    End Sub
+    ''' <summary>
+    ''' Shows that the puzzle is solved: the comp1 picture over the middle of the board.
+    ''' </summary>
+    Private Sub DispComp()
+        Dim img As Image = My.Resources.comp1
+        Dim posX, posY As Integer
+        Dim g As Graphics = Graphics.FromImage(imgPuzz)
+        CenterDispCul(posX, posY, gDispX1 + gDispX2, gDispY1 + gDispY2, img.Width, img.Height)
+        g.DrawImage(img, posX, posY, img.Width, img.Height)
+        g.Dispose()
+        picQst.Refresh()
+    End Sub
+    ''' <summary>
+    ''' The digit hint: marks with MarkCheck 3 every empty cell where digit no may still go, drops the
+    ''' rectangles of other digits, and redraws. A click on a marked cell enters the digit through
+    ''' PicClickChildOne.
+    ''' </summary>
+    Private Sub LabelClickHint(ByVal no As Integer)
+        Dim childMax As Integer = retChildMax()
+        Dim tblMax As Integer = childMax * childMax
+        Dim i, j As Integer
+
+        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then tblMax = 625
+        For i = 1 To tblMax
+            If NPinfo(i).PanelNo = 0 Then
+                For j = 1 To childMax
+                    If j = no And NPinfo(i).Childinfo(j).ShowFLG = True Then
+                        NPinfo(i).Childinfo(j).MarkCheck = 3
+                    ElseIf NPinfo(i).Childinfo(j).MarkCheck = 3 Then
+                        NPinfo(i).Childinfo(j).MarkCheck = 0
+                    End If
+                Next j
+            End If
+        Next i
+        Call PanelRemakeN()
+        Call TableCopy()
+        picQst.Refresh()
+    End Sub
 
 End Class

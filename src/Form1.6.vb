@@ -536,15 +536,16 @@ Partial Public Class Form1
         Disp_PnlMake1(True)
         Disp_PnlMake2(False)
     End Sub
-    Private Sub GameModeGroupQST(ByVal ShowFLG As Boolean)
+    Private Sub Disp_PnlMake1(ByVal ShowFLG As Boolean)
         GroupBox1.Visible = ShowFLG
+        GroupBox1.Enabled = ShowFLG
     End Sub
-    Private Sub GameModeGroupQST2(ByVal ShowFLG As Boolean)
+    Private Sub Disp_PnlMake2(ByVal ShowFLG As Boolean)
         GroupBox2.Visible = ShowFLG
     End Sub
 
 
-    Private Sub GameModeGroupEdit(ByVal ShowFLG As Boolean)
+    Private Sub Disp_Edit1(ByVal ShowFLG As Boolean)
 
         DataGridView1.Visible = ShowFLG
         GroupBoxEditDelete.Visible = ShowFLG
@@ -552,12 +553,60 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub GameModeGroupAns1(ByVal ShowFLG As Boolean)
+    Private Sub Disp_Ans1(ByVal ShowFLG As Boolean)
 
         DataGridView1.Visible = ShowFLG
         GroupBoxAns.Visible = ShowFLG
 
 
+    End Sub
+
+    Private Sub Disp_Edit2(ByVal ShowFLG As Boolean)
+        picQst.Visible = ShowFLG
+        GroupBoxEdit.Visible = ShowFLG
+    End Sub
+
+    Private Sub Disp_Ans2(ByVal ShowFLG As Boolean)
+        picQst.Visible = ShowFLG
+        GroupBoxAnsSave.Visible = ShowFLG
+        GroupBoxAnsLoad.Visible = ShowFLG
+        GroupBoxAnsBack.Visible = ShowFLG
+        pnlNoDisp.Visible = ShowFLG
+        GroupBoxMark.Visible = ShowFLG
+        lblMndaiName.Visible = ShowFLG
+    End Sub
+
+    ''' <summary>
+    ''' Sets up the puzzle list that DataView_HEAD fills and GridRowDataGet reads: one whole row is
+    ''' selected at a time, there is no new-row line, and columns 6 to 11 are kept but not shown.
+    ''' </summary>
+    Private Sub DataGridInitial()
+        Dim i As Integer
+        DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        DataGridView1.MultiSelect = False
+        DataGridView1.AllowUserToAddRows = False
+        For i = 6 To 11
+            DataGridView1.Columns(i).Visible = False
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Enables the start and load choices that the chosen row's saved slots allow, with 最初から
+    ''' checked. The list's panel count is TEMP plus the three marks, so TEMP is what is left.
+    ''' </summary>
+    Private Sub AnsSelect()
+        rdbLastSave.Enabled = (gMovePanelCount - gMoveMark1 - gMoveMark2 - gMoveMark3 <> 0)
+        rdbMark1.Enabled = (gMoveMark1 <> 0)
+        rdbMark2.Enabled = (gMoveMark2 <> 0)
+        rdbMark3.Enabled = (gMoveMark3 <> 0)
+        rdbAns.Enabled = gMoveCompFLG
+        rdbFirst.Checked = True
+
+        rbtLoadLast.Enabled = rdbLastSave.Enabled
+        rbtLoadMark1.Enabled = rdbMark1.Enabled
+        rbtLoadMark2.Enabled = rdbMark2.Enabled
+        rbtLoadMark3.Enabled = rdbMark3.Enabled
+        rbtLoadAns.Enabled = rdbAns.Enabled
     End Sub
 
     '
@@ -727,7 +776,7 @@ Partial Public Class Form1
 
         DataView_HEAD()
 
-        GameModeGroupEdit(True)
+        Disp_Edit1(True)
 
         GridRowDataGet()
 
@@ -926,6 +975,111 @@ Partial Public Class Form1
         DataGridView1.Visible = True
         Valueinit.gEditMode = False
         ButtonEditWrite.Enabled = True
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        ' FirstDisp leaves the make or edit screen and shows the solve list.
+        Valueinit.gAnsMode = False
+        FirstDisp()
+    End Sub
+
+    Private Sub DataGridView1_MouseUp(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseUp
+        GridRowDataGet()
+        If GroupBoxAns.Visible = True Then
+            If gMoveGameID = "" Then
+                ButtonAnsStart.Enabled = False
+            Else
+                AnsSelect()
+                ButtonAnsStart.Enabled = True
+            End If
+        ElseIf GroupBoxEditDelete.Visible = True Then
+            ButtonEditStart.Enabled = (gMoveGameID <> "")
+            ButtonDelete.Enabled = (gMoveGameID <> "")
+        End If
+    End Sub
+
+    Private Sub ButtonAnsStart_Click(sender As Object, e As EventArgs) Handles ButtonAnsStart.Click
+        Dim loadType As Integer = cLoadFirst
+        Dim pnlCnt As Integer = 0
+
+        GridRowDataGet()
+        If gMoveGameID = "" Then
+            Exit Sub
+        End If
+        gGetPuzzl_ID = gMoveGameID
+        gGetPuzzl_GameMode = gMoveGameType
+
+        If rdbLastSave.Checked = True Then loadType = cLoadLastSave
+        If rdbMark1.Checked = True Then loadType = cLoadMark1
+        If rdbMark2.Checked = True Then loadType = cLoadMark2
+        If rdbMark3.Checked = True Then loadType = cLoadMark3
+        If rdbAns.Checked = True Then loadType = cLoadAns
+        DataView_DataAns(loadType)
+        PanelMake_DataRead()
+
+        picQst.Left = 0
+        picQst.Top = MenuStrip1.Height + 10
+        picQst.Width = gDispX2 + 10
+        picQst.Height = gDispY2 + 10
+
+        ' The play screen's groups stand in one column right of the board, the digit labels below both.
+        lblMndaiName.Location = New Point(picQst.Left + picQst.Width + 20, picQst.Top)
+        GroupBoxAnsSave.Location = New Point(lblMndaiName.Left, lblMndaiName.Bottom + 10)
+        GroupBoxAnsLoad.Location = New Point(lblMndaiName.Left, GroupBoxAnsSave.Bottom + 10)
+        GroupBoxMark.Location = New Point(lblMndaiName.Left, GroupBoxAnsLoad.Bottom + 10)
+        GroupBoxAnsBack.Location = New Point(lblMndaiName.Left, GroupBoxMark.Bottom + 10)
+        pnlNoDisp.Location = New Point(picQst.Left, Math.Max(picQst.Bottom, GroupBoxAnsBack.Bottom))
+
+        gGameMode = 1
+        gAnsMode = True
+        Disp_Ans1(False)
+        Disp_Ans2(True)
+        lblMndaiName.Text = gMoveGameName
+        DispPanelCount(pnlCnt)
+    End Sub
+
+    Private Sub ButtonAnsBack_Click(sender As Object, e As EventArgs) Handles ButtonAnsBack.Click
+        gAnsMode = False
+        FirstDisp()
+    End Sub
+
+    Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
+        DataUpDate(False)
+    End Sub
+
+    Private Sub ButtonLoad_Click(sender As Object, e As EventArgs) Handles ButtonLoad.Click
+        Dim pnlCnt As Integer = 0
+        DataLoad()
+        PanelMake_DataRead()
+        picQst.Refresh()
+        DispPanelCount(pnlCnt)
+    End Sub
+
+    Private Sub ButtonHint_Click(sender As Object, e As EventArgs) Handles ButtonHint.Click
+        Dim parentNo As Integer = 0
+        Dim childNo As Integer = 0
+        Dim hintType As String = Nothing
+
+        Select Case gGetPuzzl_GameMode
+            Case 2, 3
+                Hint16x16(parentNo, childNo, hintType)
+            Case 4
+                Hint25x25(parentNo, childNo, hintType)
+        End Select
+        If parentNo = 0 Or childNo = 0 Then
+            Exit Sub
+        End If
+        NPinfo(parentNo).Childinfo(childNo).MarkCheck = 3
+        PanelRemakeN()
+        TableCopy()
+        picQst.Refresh()
+    End Sub
+
+    Private Sub lblNo_Click(sender As Object, e As EventArgs) Handles lblNo1.Click, lblNo2.Click, lblNo3.Click, lblNo4.Click, lblNo5.Click, _
+        lblNo6.Click, lblNo7.Click, lblNo8.Click, lblNo9.Click, lblNo10.Click, lblNo11.Click, lblNo12.Click, lblNo13.Click, lblNo14.Click, _
+        lblNo15.Click, lblNo16.Click, lbl17.Click, lbl18.Click, lbl19.Click, lbl20.Click, lbl21.Click, lbl22.Click, lbl23.Click, lbl24.Click, lbl25.Click
+        ' _Label holds the labels in digit order.
+        LabelClickHint(_Label.IndexOf(sender) + 1)
     End Sub
 
 End Class

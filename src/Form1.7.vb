@@ -401,6 +401,44 @@ Partial Public Class Form1
         Return res
 
     End Function
+    ' インポート
+    Private Sub ButtonImport_Click(sender As Object, e As EventArgs) Handles ButtonImport.Click
+        Dim childMax As Integer = retChildMax()
+        Dim lineNo As Integer = 0
+        Dim st As String
+        Dim i As Integer
+
+        ' Cancelling the dialog changes nothing.
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
+
+        ' Read in Shift_JIS, as ExportSave writes. Lines that GetLineData returns empty don't count.
+        For Each line As String In System.IO.File.ReadAllLines(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            st = GetLineData(line, childMax)
+            If st = "" Then Continue For
+            lineNo = lineNo + 1
+            If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                For i = 1 To st.Length
+                    ImportSetConnect(lineNo, i, CInt(Mid(st, i, 1)))
+                Next i
+            ElseIf lineNo <= childMax Then
+                ' Two digits a cell: line n fills row n.
+                For i = 1 To childMax
+                    ImportSet((lineNo - 1) * childMax + i, CInt(Mid(st, i * 2 - 1, 2)))
+                Next i
+            End If
+        Next
+
+        Call PanelRemakeN()
+        Call TableCopy()
+        picQst.Refresh()
+        If PanelCount() = 0 Then
+            ButtonImport.Enabled = True
+        Else
+            ButtonImport.Enabled = False
+        End If
+    End Sub
     ' エクスポート
     Private Sub ButtonExport_Click(sender As Object, e As EventArgs) Handles ButtonExport.Click
         Dim fname As String
@@ -450,7 +488,7 @@ Partial Public Class Form1
         GroupBoxAns.Left = DataGridView1.Left + DataGridView1.Width + 50
 
         DataView_HEAD()
-        GameModeGroupAns1(True)
+        Disp_Ans1(True)
         ' Cleared first so that, if GridRowDataGet sets no ID, Start stays disabled and AnsSelect
         ' is not called.
         gMoveGameID = ""
@@ -553,7 +591,7 @@ Module Valueinit
     Public gKeySHIFT As Boolean
     Public gKeyCTRL As Boolean
 
-    Public gGetPuzzl_GameMode As Integer
+    Public Property gGetPuzzl_GameMode As Integer
     Public gGameMode As Integer
 End Module
 
@@ -570,10 +608,10 @@ Public Structure PnlInfo
     Dim PanelPositionX As Integer
     Dim PanelPositionY As Integer
     Dim DiagGroup As Integer
-    Dim ShowX As Integer
-    Dim ShowY As Integer
-    Dim ShowWidth As Integer
-    Dim ShowHeight As Integer
+    Property ShowX As Integer
+    Property ShowY As Integer
+    Property ShowWidth As Integer
+    Property ShowHeight As Integer
     ''' <summary>
     ''' VBFixedArray does not allocate the array, so Childinfo stays Nothing until Initialize is
     ''' called.

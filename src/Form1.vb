@@ -455,5 +455,55 @@ NextMng1:
 
     End Sub
 
+    ''' <summary>
+    ''' The four-grid twin of Disp9x9LineConnect5: the thin inner lines of grids 1 to 4.
+    ''' </summary>
+    Private Sub Disp9x9LineConnect4()
+        Dim MyGraphics As Graphics = Graphics.FromImage(imgPuzz)
+        Dim ix, iy, ia As Integer
+
+        For ix = 0 To 3
+            For iy = 2 To 9
+                ia = ix * (100) + iy
+                MyGraphics.DrawLine(Pens.Black, NPinfo(ia).ShowX, NPinfo(ia).ShowY, NPinfo(ia).ShowX, NPinfo(ia + 72).ShowY + NPinfo(ia + 72).ShowHeight)
+            Next iy
+        Next ix
+        For iy = 0 To 3
+            For ix = 10 To 73 Step 9
+                ia = iy * (100) + ix
+                MyGraphics.DrawLine(Pens.Black, NPinfo(ia).ShowX, NPinfo(ia).ShowY, NPinfo(ia + 8).ShowX + NPinfo(ia + 8).ShowWidth, NPinfo(ia).ShowY)
+            Next ix
+        Next iy
+
+        MyGraphics.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Fills every cell of the linked grids by its PanelBackColor, in the colours of
+    ''' PanelReMake_AreaClear. Cells outside the grids have DiagGroup 0 and are skipped.
+    ''' </summary>
+    Private Sub Disp9x9RectConnect4()
+        Dim MyGraphics As Graphics = Graphics.FromImage(imgPuzz)
+        Dim brushCell As New SolidBrush(Color.FromArgb(163, 254, 204))
+        Dim brushHint As New SolidBrush(Color.FromArgb(255, 228, 120))
+        Dim i As Integer
+
+        For i = 1 To 625
+            If NPinfo(i).DiagGroup <> 0 Then
+                MyGraphics.FillRectangle(If(NPinfo(i).PanelBackColor = 0, brushCell, brushHint), NPinfo(i).ShowX, NPinfo(i).ShowY, NPinfo(i).ShowWidth, NPinfo(i).ShowHeight)
+            End If
+        Next i
+
+        brushCell.Dispose()
+        brushHint.Dispose()
+        MyGraphics.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The five grids are filled by the same pass as the four.
+    ''' </summary>
+    Private Sub Disp9x9RectConnect5()
+        Disp9x9RectConnect4()
+    End Sub
 
 End Class
