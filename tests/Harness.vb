@@ -82,9 +82,8 @@ Public MustInherit Class ProgramTest
             ElseIf reply Is Nothing Then
                 open.DialogResult = DialogResult.Cancel
             Else
-                For Each c As Control In open.Controls
-                    If TypeOf c Is ComboBox AndAlso c.Text <> "" Then c.Text = CStr(reply)
-                Next
+                ' The file name box is the dialog's last plain combo box.
+                open.Controls.Cast(Of Control)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = CStr(reply)
                 For Each c As Control In open.Controls
                     If TypeOf c Is Button AndAlso (c.Text = "Open" Or c.Text = "Save") Then CType(c, Button).PerformClick()
                 Next

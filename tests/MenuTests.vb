@@ -1,0 +1,68 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports EvtaLin
+
+Public Class MenuTests
+    Inherits ProgramTest
+
+    <Fact>
+    Public Sub ThePuzzleMenuLeavesABoardOnlyTheWayItCame()
+        MakeBoard(0, "", 1, 5)
+        F.PUZZLEToolStripMenuItem.PerformClick()
+        Assert.Equal({True, False, False}, {F.問題作成ToolStripMenuItem.Enabled, F.ToolStripMenuItem1.Enabled, F.問題修正削除ToolStripMenuItem.Enabled})
+        F.問題作成ToolStripMenuItem.PerformClick()
+        Assert.True(F.GroupBox1.Visible And F.GroupBox1.Enabled And Not F.picQst.Visible)
+
+        F.Button1.PerformClick()
+        ClickCell(1, 5)
+        F.Button2.PerformClick()
+        F.PUZZLEToolStripMenuItem.PerformClick()
+        F.ToolStripMenuItem1.PerformClick()
+        Assert.True(F.GroupBoxAns.Visible And Not F.GroupBox1.Visible)
+        ChooseRow(0)
+        F.ButtonAnsStart.PerformClick()
+        F.PUZZLEToolStripMenuItem.PerformClick()
+        Assert.Equal({False, True, False}, {F.問題作成ToolStripMenuItem.Enabled, F.ToolStripMenuItem1.Enabled, F.問題修正削除ToolStripMenuItem.Enabled})
+        F.ToolStripMenuItem1.PerformClick()
+        Assert.True(F.GroupBoxAns.Visible And Not F.picQst.Visible And Not F.GroupBoxMark.Visible)
+
+        F.PUZZLEToolStripMenuItem.PerformClick()
+        F.問題修正削除ToolStripMenuItem.PerformClick()
+        Assert.True(F.GroupBoxEditDelete.Visible And Not F.GroupBoxAns.Visible)
+    End Sub
+
+    ''' <summary>The program as its users start it, in its own process on the test display.</summary>
+    Private Shared Function Launch() As Process
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDir, "EvtaLin.exe") & """") With {.UseShellExecute = False})
+        Threading.Thread.Sleep(6000)
+        Return p
+    End Function
+
+    ''' <summary>Keys typed into the window in the middle of the screen, where the program opens.</summary>
+    Private Shared Sub Keys(ByVal ParamArray keys() As String)
+        Process.Start("xdotool", "mousemove 960 540").WaitForExit()
+        For Each k As String In keys
+            Process.Start("xdotool", "key " & k).WaitForExit()
+            Threading.Thread.Sleep(500)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FileExitEndsTheProgram()
+        F.Hide()
+        Dim program As Process = Launch()
+        Assert.False(program.HasExited)
+        Keys("alt+f", "x")
+        Assert.True(program.WaitForExit(15000))
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheDatabaseTheProgramSaysSoAndStops()
+        F.Hide()
+        File.Delete(Path.Combine(AppDir, "evtalin.mdb"))
+        Dim program As Process = Launch()
+        Assert.False(program.HasExited)             ' its message waits for the user
+        Keys("Return")
+        Assert.True(program.WaitForExit(15000))
+    End Sub
+End Class
