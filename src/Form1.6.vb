@@ -1030,7 +1030,6 @@ Partial Public Class Form1
         GroupBoxAnsBack.Location = New Point(lblMndaiName.Left, GroupBoxMark.Bottom + 10)
         pnlNoDisp.Location = New Point(picQst.Left, Math.Max(picQst.Bottom, GroupBoxAnsBack.Bottom))
 
-        gGameMode = 1
         gAnsMode = True
         Disp_Ans1(False)
         Disp_Ans2(True)
