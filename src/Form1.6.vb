@@ -607,6 +607,9 @@ Partial Public Class Form1
         rbtLoadMark2.Enabled = rdbMark2.Enabled
         rbtLoadMark3.Enabled = rdbMark3.Enabled
         rbtLoadAns.Enabled = rdbAns.Enabled
+        For Each rbt As RadioButton In New RadioButton() {rbtLoadLast, rbtLoadMark1, rbtLoadMark2, rbtLoadMark3, rbtLoadAns}
+            If rbt.Enabled = False Then rbt.Checked = False
+        Next
     End Sub
 
     '

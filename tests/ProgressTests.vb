@@ -44,4 +44,26 @@ Public Class ProgressTests
         Assert.Equal(rows, Query("SELECT COUNT(*) || '/' || SUM(PanelNo) FROM NPINFO"))
         Assert.Equal({5, 6}, Board(2))
     End Sub
+
+    <Fact>
+    Public Sub ALoadChoiceLeftFromAnotherPuzzleStaysUnchosenWhenItsSlotIsEmpty()
+        MakeBoard(0, "A", 1, 5)
+        F.Button2.PerformClick()
+        Threading.Thread.Sleep(1000)            ' TIME_ID is the save time to the second
+        MakeBoard(0, "B", 1, 3)
+        F.Button2.PerformClick()
+        StartSolving()
+        F.rdbSaveMark2.Checked = True
+        F.ButtonSave.PerformClick()
+        F.rbtLoadMark2.Checked = True
+        F.ButtonLoad.PerformClick()
+
+        F.ButtonAnsBack.PerformClick()
+        ChooseRow(1)
+        F.ButtonAnsStart.PerformClick()
+        Answer(DialogResult.OK)
+        F.ButtonLoad.PerformClick()
+        Assert.Equal({3, 0}, Board(2))
+        Assert.Equal({"読み込み形式が選択されていません"}, Messages)
+    End Sub
 End Class
