@@ -953,14 +953,10 @@ Partial Public Class Form1
 
         If Valueinit.gMoveGameID = "" Then
             ButtonEditStart.Enabled = False
-        ElseIf Valueinit.gMovePanelCount <> Nothing Then
-            ButtonEditStart.Enabled = False
-            ButtonDelete.Enabled = False
         Else
             ButtonEditStart.Enabled = True
             ButtonDelete.Enabled = True
         End If
-        ButtonDelete.Enabled = True
     End Sub
 
     Private Sub ButtonEditWrite_Click(sender As Object, e As EventArgs) Handles ButtonEditWrite.Click
