@@ -11,10 +11,10 @@ Partial Public Class Form1
 
         Dim i4 As Integer
         Dim i5 As Integer
-        Dim Temp4 As String
+        Dim npKey As String
 
-        Dim GameMode As Integer
-        Dim Panels As Integer
+        Dim tblMax As Integer
+        Dim childMax As Integer
         Dim TempSave As Integer
 
         Dim Datareader As OleDbDataReader
@@ -35,28 +35,28 @@ Partial Public Class Form1
         i4 = 0
         iNo = 0
         '-----------------
-        GameMode = 0
+        tblMax = 0
         i5 = 0
-        Temp4 = Nothing
+        npKey = Nothing
         Dim Str1 As String = Nothing
         Dim Str2 As String = Nothing
         TempSave = 0
         SqlTxt = Nothing
 
-        Dim WriteConnect As New OleDbConnection(gOleConText)
-        Command = WriteConnect.CreateCommand()
+        Dim dCon As New OleDbConnection(gOleConText)
+        Command = dCon.CreateCommand()
 
-        Panels = 0
+        childMax = 0
         ' Cells and marks per cell by mode: 0/1 give 81 and 9, 2/3 give 256 and 16, 4 gives 625
         ' and 25, 5/6 give 625 and 9. Any other mode leaves both 0, so no marks are read and no
         ' child positions are set.
         Select Case gGetPuzzl_GameMode
             Case 0, 1
-                GameMode = 81
-                Panels = 9
-            Case 2, 3 : GameMode = 256 : Panels = 16
-            Case 4 : GameMode = 625 : Panels = 25
-            Case 5, 6 : GameMode = 625 : Panels = 9
+                tblMax = 81
+                childMax = 9
+            Case 2, 3 : tblMax = 256 : childMax = 16
+            Case 4 : tblMax = 625 : childMax = 25
+            Case 5, 6 : tblMax = 625 : childMax = 9
         End Select
 
 
@@ -84,7 +84,7 @@ Partial Public Class Form1
         ' Str1 holds the slot filter only until this query is built; inside the loop it is reused
         ' for the ChildFLG string.
         SqlTxt = SqlTxt & "where (TIME_ID ='" & gGetPuzzl_ID & "' and " & Str1 & " ) "
-        WriteConnect.Open()
+        dCon.Open()
         Command.CommandText = SqlTxt
         Datareader = Command.ExecuteReader()
         Do While Datareader.Read = True
@@ -128,7 +128,7 @@ Partial Public Class Form1
 
             Str1 = CStr(Datareader("ChildFLG"))
             Str2 = CStr(Datareader("ChildMark"))
-            For i6 = 1 To Panels
+            For i6 = 1 To childMax
                 ' Any character other than "0" shows the mark, so a missing position also counts
                 ' as shown.
                 If Mid(Str1, i6, 1) = "0" Then
@@ -139,21 +139,21 @@ Partial Public Class Form1
                 End If
             Next i6
 
-            For i6 = 1 To Panels
+            For i6 = 1 To childMax
                 NPinfo(iNo).Childinfo(i6).MarkCheck = CType(Mid(Str2, i6, 1), Integer)
             Next i6
 
 
         Loop
         Datareader.Close()
-        WriteConnect.Close()
+        dCon.Close()
 
         ' Must run before the loop below, which reads the per-mark offsets from ReadChildInfo.
-        ReadCoordinate_ChildXY(Panels)
+        ReadCoordinate_ChildXY(childMax)
 
-        For i5 = 1 To GameMode
+        For i5 = 1 To tblMax
 
-            For i6 = 1 To Panels
+            For i6 = 1 To childMax
                 ' Mark positions are the panel position plus the mark offset, e.g. panel ShowX 100
                 ' with offset 12 gives 112.
                 NPinfo(i5).Childinfo(i6).ShowX = ReadChildInfo(i6).ShowX + NPinfo(i5).ShowX
@@ -201,9 +201,9 @@ Partial Public Class Form1
         '-----------------
         i5 = 0
         i6 = 0
-        Dim GameMode As Integer = 0
-        Dim Panels As Integer
-        Dim Temp4 As String = Nothing
+        Dim tblMax As Integer = 0
+        Dim childMax As Integer
+        Dim npKey As String = Nothing
         Dim GetModeStr As String = Nothing
         Dim StateModeStr As String = Nothing
         Dim Str1 As String = Nothing
@@ -211,17 +211,17 @@ Partial Public Class Form1
         Dim TempSave As Integer = 0
         SqlTxt = Nothing
 
-        Dim WriteConnect As New OleDbConnection(gOleConText)
+        Dim dCon As New OleDbConnection(gOleConText)
         Dim Command As OleDbCommand
-        Command = WriteConnect.CreateCommand()
+        Command = dCon.CreateCommand()
 
         Select Case gGetPuzzl_GameMode
             Case 0, 1
-                GameMode = 81
-                Panels = 9
-            Case 2, 3 : GameMode = 256 : Panels = 16
-            Case 4 : GameMode = 625 : Panels = 25
-            Case 5, 6 : GameMode = 625 : Panels = 9
+                tblMax = 81
+                childMax = 9
+            Case 2, 3 : tblMax = 256 : childMax = 16
+            Case 4 : tblMax = 625 : childMax = 25
+            Case 5, 6 : tblMax = 625 : childMax = 9
         End Select
 
         Select Case SaveMark
@@ -248,7 +248,7 @@ Partial Public Class Form1
                 TempSave = 5
         End Select
 
-        WriteConnect.Open()
+        dCon.Open()
         ' Clears the rows of the target slot before inserting, so a re-save replaces that slot
         ' instead of adding duplicate cell rows.
         SqlTxt = "delete from NPINFO where TIME_ID ='" & gGetPuzzl_ID & "'  and " & GetModeStr
@@ -258,7 +258,7 @@ Partial Public Class Form1
 
 
         '-----------------
-        For iNo = 1 To GameMode
+        For iNo = 1 To tblMax
             writeFLG = True
             ' Modes 5 and 6 store only cells whose DiagGroup is not 0, matching what
             ' DataWriteConnect writes when the game is created.
@@ -274,9 +274,9 @@ Partial Public Class Form1
             If writeFLG = True Then
                 ' Row key is the game ID, the cell number padded to three digits and the two-digit
                 ' slot, e.g. the ID followed by "007" and "02" for cell 7 in slot 2.
-                Temp4 = gGetPuzzl_ID & Format(iNo, "D3") & StateModeStr
+                npKey = gGetPuzzl_ID & Format(iNo, "D3") & StateModeStr
                 SqlTxt = "INSERT INTO NPINFO VALUES ("
-                SqlTxt = SqlTxt & Temp4 & ","
+                SqlTxt = SqlTxt & npKey & ","
                 SqlTxt = SqlTxt & "'" & gGetPuzzl_ID & "', " & TempSave & " ,"
                 SqlTxt = SqlTxt & iNo & ", "
                 If NPinfo(iNo).PnlLock = True Then
@@ -297,17 +297,17 @@ Partial Public Class Form1
                 SqlTxt = SqlTxt & NPinfo(iNo).ShowWidth & " ,"
                 SqlTxt = SqlTxt & NPinfo(iNo).ShowHeight & " ,"
 
-                ' Both strings are always 25 characters, the largest Panels value; positions past
-                ' Panels stay "0".
+                ' Both strings are always 25 characters, the largest childMax value; positions past
+                ' childMax stay "0".
                 Str1 = StrDup(25, "0")
                 Str2 = StrDup(25, "0")
-                For i6 = 1 To Panels
+                For i6 = 1 To childMax
                     If NPinfo(iNo).Childinfo(i6).ShowFLG = True Then
                         Mid(Str1, i6, 1) = "1"
                     End If
                 Next i6
 
-                For i6 = 1 To Panels
+                For i6 = 1 To childMax
                     ' Only marks 1 and 2 are stored; any other MarkCheck value is saved as "0".
                     If NPinfo(iNo).Childinfo(i6).MarkCheck = 1 Then
                         Mid(Str2, i6, 1) = "1"
@@ -376,7 +376,7 @@ Partial Public Class Form1
             Command.ExecuteNonQuery()
 
         End If
-        WriteConnect.Close()
+        dCon.Close()
 
     End Sub
 
@@ -387,7 +387,7 @@ Partial Public Class Form1
     Public Sub DataWriteConnect()
         Dim Str1 As String = Nothing
         Dim Str2 As String = Nothing
-        Dim Temp4 As String = Nothing
+        Dim npKey As String = Nothing
         Dim sql As String = Nothing
         Dim savedate As Date = Date.Now
         ' The save time to the second becomes TIME_ID, the key every load, update and delete
@@ -396,10 +396,10 @@ Partial Public Class Form1
         Dim GameMode As Integer = 0
         Dim i9 As Integer = 0
         Dim iNo As Integer = 0
-        Dim WriteConnect As New OleDbConnection(gOleConText)
+        Dim dCon As New OleDbConnection(gOleConText)
         Dim WriteText As String = Nothing
         Dim Command As OleDbCommand
-        Command = WriteConnect.CreateCommand()
+        Command = dCon.CreateCommand()
         Str1 = Nothing
         Str2 = Nothing
 
@@ -420,7 +420,7 @@ Partial Public Class Form1
         Command.Parameters.AddWithValue("@WriteText", WriteText)
 
 
-        WriteConnect.Open()
+        dCon.Open()
         Command.ExecuteNonQuery()
         ' The same command is reused for the cell inserts, which have no placeholders, so the
         ' title parameter is removed first.
@@ -428,9 +428,9 @@ Partial Public Class Form1
         For iNo = 1 To 625
             ' Only cells with a DiagGroup are written; the rest of the 625 cells are skipped.
             If NPinfo(iNo).DiagGroup <> 0 Then
-                Temp4 = savetime & Format(iNo, "D3") & "00"
+                npKey = savetime & Format(iNo, "D3") & "00"
                 sql = "INSERT INTO NPINFO VALUES ("
-                sql = sql & Temp4 & ","
+                sql = sql & npKey & ","
                 sql = sql & "'" & savetime & "', 0,"
                 sql = sql & iNo & ", "
                 ' A cell that already holds a number is saved as locked.
@@ -468,9 +468,9 @@ Partial Public Class Form1
                 Command.ExecuteNonQuery()
                 '----------------------------------------------
 
-                Temp4 = savetime & Format(iNo, "D3") & "04"
+                npKey = savetime & Format(iNo, "D3") & "04"
                 sql = "INSERT INTO NPINFO VALUES ("
-                sql = sql & Temp4 & ","
+                sql = sql & npKey & ","
                 sql = sql & "'" & savetime & "', 4,"
                 sql = sql & iNo & ",  "
                 If NPinfo(iNo).PanelNo <> 0 Then
@@ -498,12 +498,12 @@ Partial Public Class Form1
             End If
         Next iNo
 
-        WriteConnect.Close()
+        dCon.Close()
 
     End Sub
 
     ''' <summary>
-    ''' Creates a new game for modes 0 to 4, writing every cell of the Panels by Panels board twice,
+    ''' Creates a new game for modes 0 to 4, writing every cell of the childMax by childMax board twice,
     ''' as MARK 0 and MARK 4.
     ''' </summary>
     Public Sub DataWrite()
@@ -515,18 +515,18 @@ Partial Public Class Form1
 
         Dim Str1 As String = Nothing
         Dim Str2 As String = Nothing
-        Dim Temp4 As String = Nothing
+        Dim npKey As String = Nothing
         Dim sql As String = Nothing
         Dim savedate As Date = Date.Now
         Dim savetime As String = savedate.ToString("yyMMddHHmmss")
         Dim GameMode As Integer = 0
-        Dim Panels As Integer = 0
+        Dim childMax As Integer = 0
         Dim i9 As Integer = 0
         Dim iNo As Integer = 0
-        Dim WriteConnect As New OleDbConnection(gOleConText)
+        Dim dCon As New OleDbConnection(gOleConText)
         Dim WriteText As String = Nothing
         Dim Command As OleDbCommand
-        Command = WriteConnect.CreateCommand()
+        Command = dCon.CreateCommand()
         Str1 = Nothing
         Str2 = Nothing
 
@@ -538,15 +538,15 @@ Partial Public Class Form1
         End If
 
 
-        ' For an unknown mode Panels stays 0, so the GAMEID row is still inserted but no cell rows
+        ' For an unknown mode childMax stays 0, so the GAMEID row is still inserted but no cell rows
         ' are written.
         Select Case gGetPuzzl_GameMode
             Case 0, 1
-                Panels = 9
+                childMax = 9
             Case 2, 3
-                Panels = 16
+                childMax = 16
             Case 4
-                Panels = 25
+                childMax = 25
         End Select
 
         '  GameHeard DATA WRITE 
@@ -556,16 +556,16 @@ Partial Public Class Form1
         Command.CommandText = sql
         Command.Parameters.AddWithValue("@WriteText", WriteText)
         '---------
-        WriteConnect.Open()
+        dCon.Open()
         Command.ExecuteNonQuery()
         Command.Parameters.Clear()
 
-        ' Panels squared gives the cell count, e.g. 9 gives 81 and 16 gives 256.
-        For iNo = 1 To (Panels * Panels)
+        ' childMax squared gives the cell count, e.g. 9 gives 81 and 16 gives 256.
+        For iNo = 1 To (childMax * childMax)
 
-            Temp4 = savetime & Format(iNo, "D3") & "00"
+            npKey = savetime & Format(iNo, "D3") & "00"
             sql = "INSERT INTO NPINFO VALUES ("
-            sql = sql & Temp4 & ","
+            sql = sql & npKey & ","
             sql = sql & "'" & savetime & "', 0,"
             sql = sql & iNo & ", "
             If NPinfo(iNo).PanelNo <> 0 Then
@@ -587,7 +587,7 @@ Partial Public Class Form1
 
             Str1 = StrDup(25, "0")
             Str2 = StrDup(25, "0")
-            For i9 = 1 To Panels
+            For i9 = 1 To childMax
                 If NPinfo(iNo).Childinfo(i9).ShowFLG = True Then
                     Mid(Str1, i9, 1) = "1"
                 End If
@@ -599,9 +599,9 @@ Partial Public Class Form1
             Command.CommandText = sql
             Command.ExecuteNonQuery()
 
-            Temp4 = savetime & Format(iNo, "D3") & "04"
+            npKey = savetime & Format(iNo, "D3") & "04"
             sql = "INSERT INTO NPINFO VALUES ("
-            sql = sql & Temp4 & ","
+            sql = sql & npKey & ","
             sql = sql & "'" & savetime & "', 4,"
             sql = sql & iNo & ",  "
             If NPinfo(iNo).PanelNo <> 0 Then
@@ -630,7 +630,7 @@ Partial Public Class Form1
 
         Next iNo
 
-        WriteConnect.Close()
+        dCon.Close()
 
 
     End Sub
@@ -642,10 +642,10 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub DataDelete_All()
         Dim sql As String = Nothing
-        Dim fn As New OleDbConnection(gOleConText)
+        Dim dCon As New OleDbConnection(gOleConText)
         Dim Command As OleDbCommand
-        Command = fn.CreateCommand()
-        fn.Open()
+        Command = dCon.CreateCommand()
+        dCon.Open()
         sql = "delete from GAMEID where TIME_ID ='" & gGetPuzzl_ID & "' "
         Command.CommandText = sql
         Command.ExecuteNonQuery()
@@ -653,7 +653,7 @@ Partial Public Class Form1
         sql = "delete from NPINFO where TIME_ID ='" & gGetPuzzl_ID & "' "
         Command.CommandText = sql
         Command.ExecuteNonQuery()
-        fn.Close()
+        dCon.Close()
     End Sub
 
     ''' <summary>
@@ -661,15 +661,15 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub DataDelete_NPINFO()
         Dim sql As String = Nothing
-        Dim fn As New OleDbConnection(gOleConText)
+        Dim dCon As New OleDbConnection(gOleConText)
         Dim Command As OleDbCommand
-        Command = fn.CreateCommand()
+        Command = dCon.CreateCommand()
 
         sql = "delete from NPINFO where TIME_ID ='" & gGetPuzzl_ID & "' "
-        fn.Open()
+        dCon.Open()
         Command.CommandText = sql
         Command.ExecuteNonQuery()
-        fn.Close()
+        dCon.Close()
     End Sub
 
     ''' <summary>
@@ -677,15 +677,15 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub DataDelete_ChildINFO()
         Dim sql As String = Nothing
-        Dim fn As New OleDbConnection(gOleConText)
+        Dim dCon As New OleDbConnection(gOleConText)
         Dim Command As OleDbCommand
-        Command = fn.CreateCommand()
+        Command = dCon.CreateCommand()
 
         sql = "delete from CHILDINFO where TIME_ID ='" & gGetPuzzl_ID & "' "
-        fn.Open()
+        dCon.Open()
         Command.CommandText = sql
         Command.ExecuteNonQuery()
-        fn.Close()
+        dCon.Close()
     End Sub
 
 End Class

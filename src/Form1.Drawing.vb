@@ -13,7 +13,7 @@ Partial Public Class Form1
     ''' 8 cells later.
     ''' </summary>
     Public Sub Disp9x9LineN()
-        Dim away As Graphics = Graphics.FromImage(imgPuzz)
+        Dim dspGra As Graphics = Graphics.FromImage(imgPuzz)
         'Line(9x9,12x12,15x15)-----
         Dim ii As Integer
         Dim DspX As Integer
@@ -28,7 +28,7 @@ Partial Public Class Form1
             ' The line runs from 2 px above the top cell to 2 px below the bottom cell of the same
             ' column.
             DspY2 = NPinfo(ii + 72).ShowY() + NPinfo(ii + 72).ShowHeight() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
 nextLine:
         Next 'ii
         'Horizontal Line
@@ -38,14 +38,14 @@ nextLine:
             DspY = NPinfo(ii).ShowY() - 2
             ' ii + 8 is the last cell of the same row, so the line spans the whole row plus 2 px.
             DspX2 = NPinfo(ii + 8).ShowX() + NPinfo(ii + 8).ShowWidth() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
 nextLine2:
         Next 'ii
         ' Only in game mode 1 are the two diagonals of the gDisp rectangle drawn, crossing as an
         ' X.
         If gGetPuzzl_GameMode = 1 Then
-            away.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
-            away.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
+            dspGra.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
+            dspGra.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
         ' Pens.Black is a shared system pen and must not be disposed. This 3 px pen is created
         ' here and disposed at the end.
@@ -56,55 +56,55 @@ nextLine2:
         DspX = NPinfo(1).ShowX()
         DspY = NPinfo(1).ShowY - 2
         DspY2 = NPinfo(73).ShowY() + NPinfo(73).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         ' Block borders use x - 1 so the 3 px pen, centred on the line, covers the column edge.
         DspX = NPinfo(4).ShowX() - 1
         DspY = NPinfo(4).ShowY - 2
         DspY2 = NPinfo(76).ShowY() + NPinfo(76).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(7).ShowX() - 1
         DspY = NPinfo(7).ShowY - 2
         DspY2 = NPinfo(79).ShowY() + NPinfo(79).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(9).ShowX() + NPinfo(9).ShowWidth + 2
         DspY = NPinfo(9).ShowY - 2
         DspY2 = NPinfo(81).ShowY() + NPinfo(81).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         ' Next come the top border, the borders above block rows 4 and 7 (cells 28 and 55), and
         ' the border below the row that starts at cell 73.
         DspX = NPinfo(1).ShowX() - 0
         DspY = NPinfo(1).ShowY - 2
         DspX2 = NPinfo(9).ShowX() + NPinfo(9).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(28).ShowX() - 0
         DspY = NPinfo(28).ShowY - 2
         DspX2 = NPinfo(36).ShowX() + NPinfo(36).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
 
         DspX = NPinfo(55).ShowX() - 0
         DspY = NPinfo(55).ShowY - 2
         DspX2 = NPinfo(63).ShowX() + NPinfo(63).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(73).ShowX() - 0
         DspY = NPinfo(73).ShowY() + NPinfo(73).ShowHeight + 2
         DspX2 = NPinfo(81).ShowX() + NPinfo(81).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
         myPen.Dispose()
 
         ' A Graphics from FromImage holds GDI+ resources until it is disposed.
-        away.Dispose()
+        dspGra.Dispose()
     End Sub
     ''' <summary>
     ''' Same layout as Disp16x16LineN (cells 1 to 256, blocks of 4) but draws into picQst.Image
     ''' instead of imgPuzz, so a change to one belongs in both.
     ''' </summary>
     Public Sub Disp16x16Line()
-        Dim away As Graphics = Graphics.FromImage(picQst.Image)
+        Dim dspGra As Graphics = Graphics.FromImage(picQst.Image)
         'Line (16x16,21x21)-----
         Dim ii As Integer
         Dim DspX As Integer
@@ -119,7 +119,7 @@ nextLine2:
             DspX = NPinfo(ii).ShowX()
             DspY = NPinfo(ii).ShowY() - 2
             DspY2 = NPinfo(ii + 240).ShowY() + NPinfo(ii + 240).ShowHeight() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
 nextLine:
         Next 'ii
         'Horizontal Line
@@ -130,73 +130,73 @@ nextLine:
             DspX = NPinfo(ii).ShowX() - 0
             DspY = NPinfo(ii).ShowY() - 2
             DspX2 = NPinfo(ii + 15).ShowX() + NPinfo(ii + 15).ShowWidth() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
 nextLine2:
         Next 'ii
 
         ' For 16x16 the X is drawn in game mode 3, where 9x9 uses mode 1.
         If gGetPuzzl_GameMode = 3 Then
-            away.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
-            away.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
+            dspGra.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
+            dspGra.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
         Dim myPen As System.Drawing.Pen
         myPen = New System.Drawing.Pen(System.Drawing.Color.Black, 3)
         DspX = NPinfo(1).ShowX()
         DspY = NPinfo(1).ShowY() - 2
         DspY2 = NPinfo(241).ShowY() + NPinfo(241).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(5).ShowX() - 1
         DspY = NPinfo(5).ShowY() - 2
         DspY2 = NPinfo(245).ShowY() + NPinfo(245).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(9).ShowX() - 1
         DspY = NPinfo(9).ShowY() - 2
         DspY2 = NPinfo(249).ShowY() + NPinfo(249).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(13).ShowX() - 1
         DspY = NPinfo(13).ShowY() - 2
         DspY2 = NPinfo(253).ShowY() + NPinfo(253).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(16).ShowX() + NPinfo(16).ShowWidth + 2
         DspY = NPinfo(16).ShowY() - 2
         DspY2 = NPinfo(256).ShowY() + NPinfo(256).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(1).ShowX() - 0
         DspY = NPinfo(1).ShowY() - 2
         DspX2 = NPinfo(16).ShowX() + NPinfo(16).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(65).ShowX() - 0
         DspY = NPinfo(65).ShowY() - 2
         DspX2 = NPinfo(80).ShowX() + NPinfo(80).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(129).ShowX() - 0
         DspY = NPinfo(129).ShowY() - 2
         DspX2 = NPinfo(144).ShowX() + NPinfo(144).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(193).ShowX() - 0
         DspY = NPinfo(193).ShowY() - 2
         DspX2 = NPinfo(208).ShowX() + NPinfo(208).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(241).ShowX() - 0
         DspY = NPinfo(241).ShowY() + NPinfo(241).ShowHeight + 2
         DspX2 = NPinfo(256).ShowX() + NPinfo(256).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
         myPen.Dispose()
 
-        away.Dispose()
+        dspGra.Dispose()
     End Sub
 
     ''' <summary>
     ''' Twin of Disp16x16Line that draws into imgPuzz.
     ''' </summary>
     Public Sub Disp16x16LineN()
-        Dim away As Graphics = Graphics.FromImage(imgPuzz)
+        Dim dspGra As Graphics = Graphics.FromImage(imgPuzz)
         'Line (16x16,21x21)-----
         Dim ii As Integer
         Dim DspX As Integer
@@ -209,7 +209,7 @@ nextLine2:
             DspX = NPinfo(ii).ShowX()
             DspY = NPinfo(ii).ShowY() - 2
             DspY2 = NPinfo(ii + 240).ShowY() + NPinfo(ii + 240).ShowHeight() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
 nextLine:
         Next 'ii
         'HORIZONTAL Line
@@ -218,65 +218,65 @@ nextLine:
             DspX = NPinfo(ii).ShowX() - 0
             DspY = NPinfo(ii).ShowY() - 2
             DspX2 = NPinfo(ii + 15).ShowX() + NPinfo(ii + 15).ShowWidth() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
 nextLine2:
         Next 'ii
 
         If gGetPuzzl_GameMode = 3 Then
-            away.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
-            away.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
+            dspGra.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
+            dspGra.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
         Dim myPen As System.Drawing.Pen
         myPen = New System.Drawing.Pen(System.Drawing.Color.Black, 3)
         DspX = NPinfo(1).ShowX()
         DspY = NPinfo(1).ShowY() - 2
         DspY2 = NPinfo(241).ShowY() + NPinfo(241).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(5).ShowX() - 1
         DspY = NPinfo(5).ShowY() - 2
         DspY2 = NPinfo(245).ShowY() + NPinfo(245).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(9).ShowX() - 1
         DspY = NPinfo(9).ShowY() - 2
         DspY2 = NPinfo(249).ShowY() + NPinfo(249).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(13).ShowX() - 1
         DspY = NPinfo(13).ShowY() - 2
         DspY2 = NPinfo(253).ShowY() + NPinfo(253).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(16).ShowX() + NPinfo(16).ShowWidth + 2
         DspY = NPinfo(16).ShowY() - 2
         DspY2 = NPinfo(256).ShowY() + NPinfo(256).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(1).ShowX() - 0
         DspY = NPinfo(1).ShowY() - 2
         DspX2 = NPinfo(16).ShowX() + NPinfo(16).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(65).ShowX() - 0
         DspY = NPinfo(65).ShowY() - 2
         DspX2 = NPinfo(80).ShowX() + NPinfo(80).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(129).ShowX() - 0
         DspY = NPinfo(129).ShowY() - 2
         DspX2 = NPinfo(144).ShowX() + NPinfo(144).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(193).ShowX() - 0
         DspY = NPinfo(193).ShowY() - 2
         DspX2 = NPinfo(208).ShowX() + NPinfo(208).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(241).ShowX() - 0
         DspY = NPinfo(241).ShowY() + NPinfo(241).ShowHeight + 2
         DspX2 = NPinfo(256).ShowX() + NPinfo(256).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
         myPen.Dispose()
 
-        away.Dispose()
+        dspGra.Dispose()
     End Sub
 
     ''' <summary>
@@ -285,7 +285,7 @@ nextLine2:
     ''' here.
     ''' </summary>
     Public Sub Disp25x25Line()
-        Dim away As Graphics = Graphics.FromImage(picQst.Image)
+        Dim dspGra As Graphics = Graphics.FromImage(picQst.Image)
         'Line (25x25)-----
         Dim ii As Integer
         Dim DspX As Integer
@@ -299,7 +299,7 @@ nextLine2:
             DspX = NPinfo(ii).ShowX()
             DspY = NPinfo(ii).ShowY() - 2
             DspY2 = NPinfo(ii + 600).ShowY() + NPinfo(ii + 600).ShowHeight() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
 nextLine:
         Next 'ii
         'Horizontal Line
@@ -311,7 +311,7 @@ nextLine:
             DspX = NPinfo(ii).ShowX() - 0
             DspY = NPinfo(ii).ShowY() - 0
             DspX2 = NPinfo(ii + 24).ShowX() + NPinfo(ii + 24).ShowWidth() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
 nextLine2:
         Next 'ii
 
@@ -320,69 +320,69 @@ nextLine2:
         DspX = NPinfo(1).ShowX()
         DspY = NPinfo(1).ShowY() - 2
         DspY2 = NPinfo(601).ShowY() + NPinfo(601).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(6).ShowX() - 1
         DspY = NPinfo(6).ShowY() - 2
         DspY2 = NPinfo(606).ShowY() + NPinfo(606).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(11).ShowX() - 1
         DspY = NPinfo(11).ShowY() - 2
         DspY2 = NPinfo(611).ShowY() + NPinfo(611).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(16).ShowX() - 1
         DspY = NPinfo(16).ShowY() - 2
         DspY2 = NPinfo(616).ShowY() + NPinfo(616).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(21).ShowX() - 1
         DspY = NPinfo(21).ShowY() - 2
         DspY2 = NPinfo(621).ShowY() + NPinfo(621).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(25).ShowX() + NPinfo(25).ShowWidth + 2
         DspY = NPinfo(25).ShowY() - 2
         DspY2 = NPinfo(625).ShowY() + NPinfo(625).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(1).ShowX() - 0
         DspY = NPinfo(1).ShowY() - 2
         DspX2 = NPinfo(25).ShowX() + NPinfo(25).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(126).ShowX() - 0
         DspY = NPinfo(126).ShowY() - 0
         DspX2 = NPinfo(150).ShowX() + NPinfo(150).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(251).ShowX() - 0
         DspY = NPinfo(251).ShowY() - 0
         DspX2 = NPinfo(275).ShowX() + NPinfo(275).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(376).ShowX() - 0
         DspY = NPinfo(376).ShowY() - 0
         DspX2 = NPinfo(400).ShowX() + NPinfo(400).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(501).ShowX() - 0
         DspY = NPinfo(501).ShowY() - 0
         DspX2 = NPinfo(525).ShowX() + NPinfo(525).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(601).ShowX() - 0
         DspY = NPinfo(601).ShowY() + NPinfo(241).ShowHeight + 3
         DspX2 = NPinfo(625).ShowX() + NPinfo(625).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
 
         myPen.Dispose()
 
-        away.Dispose()
+        dspGra.Dispose()
     End Sub
     ''' <summary>
     ''' Twin of Disp25x25Line that draws into imgPuzz.
     ''' </summary>
     Public Sub Disp25x25LineN()
-        Dim away As Graphics = Graphics.FromImage(imgPuzz)
+        Dim dspGra As Graphics = Graphics.FromImage(imgPuzz)
         'Line (25x25)-----
         Dim ii As Integer
         Dim DspX As Integer
@@ -395,7 +395,7 @@ nextLine2:
             DspX = NPinfo(ii).ShowX()
             DspY = NPinfo(ii).ShowY() - 2
             DspY2 = NPinfo(ii + 600).ShowY() + NPinfo(ii + 600).ShowHeight() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX, DspY2)
 nextLine:
         Next 'ii
         'Horizontal Line
@@ -404,7 +404,7 @@ nextLine:
             DspX = NPinfo(ii).ShowX() - 0
             DspY = NPinfo(ii).ShowY() - 0
             DspX2 = NPinfo(ii + 24).ShowX() + NPinfo(ii + 24).ShowWidth() + 2
-            away.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
+            dspGra.DrawLine(Pens.Black, DspX, DspY, DspX2, DspY)
 nextLine2:
         Next 'ii
 
@@ -413,63 +413,63 @@ nextLine2:
         DspX = NPinfo(1).ShowX()
         DspY = NPinfo(1).ShowY() - 2
         DspY2 = NPinfo(601).ShowY() + NPinfo(601).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(6).ShowX() - 1
         DspY = NPinfo(6).ShowY() - 2
         DspY2 = NPinfo(606).ShowY() + NPinfo(606).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(11).ShowX() - 1
         DspY = NPinfo(11).ShowY() - 2
         DspY2 = NPinfo(611).ShowY() + NPinfo(611).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(16).ShowX() - 1
         DspY = NPinfo(16).ShowY() - 2
         DspY2 = NPinfo(616).ShowY() + NPinfo(616).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(21).ShowX() - 1
         DspY = NPinfo(21).ShowY() - 2
         DspY2 = NPinfo(621).ShowY() + NPinfo(621).ShowHeight() + 2
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
         DspX = NPinfo(25).ShowX() + NPinfo(25).ShowWidth + 2
         DspY = NPinfo(25).ShowY() - 2
         DspY2 = NPinfo(625).ShowY() + NPinfo(625).ShowHeight() + 3
-        away.DrawLine(myPen, DspX, DspY, DspX, DspY2)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX, DspY2)
 
         DspX = NPinfo(1).ShowX() - 0
         DspY = NPinfo(1).ShowY() - 2
         DspX2 = NPinfo(25).ShowX() + NPinfo(25).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(126).ShowX() - 0
         DspY = NPinfo(126).ShowY() - 0
         DspX2 = NPinfo(150).ShowX() + NPinfo(150).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(251).ShowX() - 0
         DspY = NPinfo(251).ShowY() - 0
         DspX2 = NPinfo(275).ShowX() + NPinfo(275).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(376).ShowX() - 0
         DspY = NPinfo(376).ShowY() - 0
         DspX2 = NPinfo(400).ShowX() + NPinfo(400).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(501).ShowX() - 0
         DspY = NPinfo(501).ShowY() - 0
         DspX2 = NPinfo(525).ShowX() + NPinfo(525).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
         DspX = NPinfo(601).ShowX() - 0
         DspY = NPinfo(601).ShowY() + NPinfo(241).ShowHeight + 3
         DspX2 = NPinfo(625).ShowX() + NPinfo(625).ShowWidth + 3
-        away.DrawLine(myPen, DspX, DspY, DspX2, DspY)
+        dspGra.DrawLine(myPen, DspX, DspY, DspX2, DspY)
 
 
         myPen.Dispose()
 
-        away.Dispose()
+        dspGra.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the digit image for intNo centred in the cell at (DspX, DspY) on picQst.Image. An
@@ -484,18 +484,18 @@ nextLine2:
                                 ByVal colorOn As Boolean)
 
         If intNo = 0 Then Exit Sub
-        Dim away As Graphics '11-4
-        Dim Items As Image '11-4
+        Dim dspGra As Graphics '11-4
+        Dim img As Image '11-4
         Dim wW, hH As Integer '11-4
         Dim xL, yT As Integer
         Dim wL, hT As Integer
         Dim xL16, yT16 As Integer
 
         wW = 0 : hH = 0
-        away = Graphics.FromImage(picQst.Image)
-        Items = ImageDataGet(intNo, BigorSmall, colorOn)
-        wW = Items.Width
-        hH = Items.Height
+        dspGra = Graphics.FromImage(picQst.Image)
+        img = ImageDataGet(intNo, BigorSmall, colorOn)
+        wW = img.Width
+        hH = img.Height
         ' Sizes are scaled by 10 and halved, so the difference divided by 10 is half the free
         ' space, and Int floors it. Example: a cell 30 wide and an image 17 wide give (150 - 85) /
         ' 10 = 6.5, floored to 6, so the image starts 6 px in. An image wider than the cell gives
@@ -506,8 +506,8 @@ nextLine2:
         hT = CInt(hH * 10 / 2)
         xL = CInt(Int((xL - wL) / 10) + DspX)
         yT = CInt(Int((yT - hT) / 10) + DspY)
-        away.DrawImage(Items, xL, yT, wW, hH)
-        away.Dispose()
+        dspGra.DrawImage(img, xL, yT, wW, hH)
+        dspGra.Dispose()
         Exit Sub
     End Sub
     ''' <summary>
@@ -522,7 +522,7 @@ nextLine2:
         Dim XwidthAdj, XwidthAdjS As Integer '3-7
         Dim YHeightAdj, YHeightAdjS As Integer '3-7
         Dim YHightAdjS As Integer
-        Dim away As Graphics
+        Dim dspGra As Graphics
         Dim XwidthA As Integer
         Dim XwidthB As Integer
         Dim YHeightA As Integer
@@ -531,7 +531,7 @@ nextLine2:
         XwidthAdj = 0 : XwidthAdjS = 0
         YHeightAdj = 0 : YHeightAdjS = 0
         YHightAdjS = 0
-        away = Graphics.FromImage(imgPuzz)
+        dspGra = Graphics.FromImage(imgPuzz)
         XwidthA = 0 : XwidthB = 0 : YHeightA = 0
         ' The insets depend on the game mode. Any mode not listed keeps all three at 0.
         Select Case gGetPuzzl_GameMode()
@@ -556,10 +556,10 @@ nextLine2:
         yLarge = CInt(Int(intHeight / 3) + DspY)
         x1 = DspX + 2 + XwidthA
         x2 = x1 + intWidth - 2 + XwidthB
-        away.DrawLine(Pens.Red, x1, yLarge, x2, yLarge)
+        dspGra.DrawLine(Pens.Red, x1, yLarge, x2, yLarge)
         yLarge = CInt(Int(intHeight / 3) * 2 + DspY)
-        away.DrawLine(Pens.Red, x1, yLarge + YHeightA, x2, yLarge + YHeightA)
-        away.Dispose()
+        dspGra.DrawLine(Pens.Red, x1, yLarge + YHeightA, x2, yLarge + YHeightA)
+        dspGra.Dispose()
         Exit Sub
     End Sub
 
@@ -572,7 +572,7 @@ nextLine2:
     Public Sub DrawNoQSTRectangle(ByVal DspX As Integer, ByVal DspY As Integer, _
                                 ByVal intWidth As Integer, _
                                 ByVal intHeight As Integer)
-        Dim how As Graphics = Graphics.FromImage(imgPuzz)
+        Dim dspGra As Graphics = Graphics.FromImage(imgPuzz)
         Dim YHightAdjS As Integer = 0
 
         Dim YHightAdjSY As Integer = 0 '3-7
@@ -589,9 +589,9 @@ nextLine2:
             YHeightAdj = 2
             YHightAdjSY = 5
         End If
-        how.DrawRectangle(Pens.Red, DspX + YHeightAdj, DspY + XwidthAdjS, _
+        dspGra.DrawRectangle(Pens.Red, DspX + YHeightAdj, DspY + XwidthAdjS, _
                         intWidth - YHightAdjSY, intHeight - YHightAdjS)
-        how.Dispose()
+        dspGra.Dispose()
         Exit Sub
     End Sub
 
@@ -603,7 +603,7 @@ nextLine2:
     Public Sub DrawNoQSTEllipse(ByVal DspX As Integer, ByVal DspY As Integer, _
                             ByVal intWidth As Integer, _
                             ByVal intHeight As Integer)
-        Dim away As Graphics = Graphics.FromImage(imgPuzz)
+        Dim dspGra As Graphics = Graphics.FromImage(imgPuzz)
 
         Dim XwidthD As Integer = 0
         Dim XwidthE As Integer = 0
@@ -630,9 +630,9 @@ nextLine2:
                 YHeightE = 5
         End Select
 
-        away.DrawEllipse(Pens.Red, DspX + XwidthD, DspY + YHeightD, _
+        dspGra.DrawEllipse(Pens.Red, DspX + XwidthD, DspY + YHeightD, _
                                 intWidth - XwidthE, intHeight - YHeightE)
-        away.Dispose()
+        dspGra.Dispose()
         Exit Sub
     End Sub
 
@@ -653,19 +653,19 @@ nextLine2:
 
 
         Dim Ws As Integer, Hs As Integer
-        Dim away As Graphics '11-4
-        Dim Items As Image '11-4
+        Dim dspGra As Graphics '11-4
+        Dim img As Image '11-4
         Dim wo, ho As Integer '11-4
         wo = 0 : ho = 0
-        away = Graphics.FromImage(imgPuzz)
-        Items = ImageDataGet(intNo, BigorSmall, colorOn) '11-4
-        wo = Items.Width
-        ho = Items.Height
+        dspGra = Graphics.FromImage(imgPuzz)
+        img = ImageDataGet(intNo, BigorSmall, colorOn) '11-4
+        wo = img.Width
+        ho = img.Height
         CenterDispCul(Ws, Hs, intWidth, intHeight, wo, ho)
         Ws = Ws + DspX
         Hs = Hs + DspY
-        away.DrawImage(Items, Ws, Hs, wo, ho)
-        away.Dispose()
+        dspGra.DrawImage(img, Ws, Hs, wo, ho)
+        dspGra.Dispose()
         Exit Sub
     End Sub
     ''' <summary>
@@ -673,7 +673,7 @@ nextLine2:
     ''' MarkCheck of 1 draws a circle and any other value an equals sign.
     ''' </summary>
     Private Sub SuppWindowMark2(ByVal childNo As Integer)
-        Dim away As Graphics
+        Dim dspGra As Graphics
         Dim Spx As Integer = gSuppTBL(childNo).ShowX + gSuppDispX
         Dim Spx2 As Integer
         Dim Spy As Integer = gSuppTBL(childNo).ShowY + gSuppDispY
@@ -686,13 +686,13 @@ nextLine2:
         Dim Spy2A As Integer = 0
         ' CreateGraphics paints on the control surface, not into picQst.Image, so the mark is lost
         ' at the next repaint of picQst and has to be drawn again.
-        away = picQst.CreateGraphics          '09-02-06
+        dspGra = picQst.CreateGraphics          '09-02-06
         If mC = 1 Then
             Spx2A = Spx + 5
             wL = wL - 5
             hT = hT - 5
             Spy2A = Spy + 2
-            away.DrawEllipse(Pens.Red, Spx2A, Spy2A, wL, hT)
+            dspGra.DrawEllipse(Pens.Red, Spx2A, Spy2A, wL, hT)
         Else
             ' Example: hT 30 puts the lines at Spy + 10 and Spy + 20, running from Spx + 10 to Spx
             ' + wL - 5.
@@ -700,11 +700,11 @@ nextLine2:
             Spx2 = Spx + 10
             Spx2A = Spx + wL - 5
 
-            away.DrawLine(Pens.Red, Spx2, SpyA, Spx2A, SpyA)
+            dspGra.DrawLine(Pens.Red, Spx2, SpyA, Spx2A, SpyA)
             SpyA = CInt(Int(hT / 3) * 2 + Spy)
-            away.DrawLine(Pens.Red, Spx2, SpyA, Spx2A, SpyA)
+            dspGra.DrawLine(Pens.Red, Spx2, SpyA, Spx2A, SpyA)
         End If
-        away.Dispose()
+        dspGra.Dispose()
         Exit Sub
     End Sub
 

@@ -344,12 +344,12 @@ Partial Public Class Form1
     ''' </summary>
     Private Function GetLineData(st As String, childMax As Integer) As String
         Dim ii As Integer
-        Dim romast As String
+        Dim trimSt As String
         Dim tabst As String
         Dim res As String = Nothing
 
         ii = 0
-        romast = Nothing
+        trimSt = Nothing
         tabst = Nothing
         If st = "" Then
             res = ""
@@ -358,14 +358,14 @@ Partial Public Class Form1
         ' Tabs become spaces before Trim because Trim does not remove tabs. Without this, a
         ' leading tab would count as a non-digit and the whole line would be rejected.
         tabst = st.Replace(vbTab, " ")
-        romast = Trim(tabst)
-        If romast = "" Then
+        trimSt = Trim(tabst)
+        If trimSt = "" Then
             res = ""
             Return res
         End If
 
-        For ii = 1 To romast.Length Step 1
-            tabst = Mid(romast, ii, 1)
+        For ii = 1 To trimSt.Length Step 1
+            tabst = Mid(trimSt, ii, 1)
             Select Case tabst
                 Case Is = "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
                     If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then '4並べ

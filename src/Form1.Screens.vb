@@ -11,9 +11,9 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub DataReMake()
         Dim ChildMax As Integer
-        Dim cmb As OleDbConnection
+        Dim dCon As OleDbConnection
         Dim P_Count As Integer = 0
-        Dim PanelChild2 As String
+        Dim npKey As String
         Dim ChildCount As Integer
         Dim ChildCount2 As Integer = 0
         Dim NowCount As Integer
@@ -22,19 +22,19 @@ Partial Public Class Form1
         Dim Strsql As String
         Dim cmd As OleDbCommand
 
-        PanelChild2 = Nothing
+        npKey = Nothing
         NowCount = 0
         ChildSHOW = Nothing
         ChildSHOW2 = Nothing
         Strsql = Nothing
         ChildMax = GameStart.retChildMax
 
-        cmb = New OleDbConnection(Valueinit.gOleConText)
-        cmd = cmb.CreateCommand()
+        dCon = New OleDbConnection(Valueinit.gOleConText)
+        cmd = dCon.CreateCommand()
 
         DataDelete_NPINFO()
 
-        cmb.Open()
+        dCon.Open()
 
         ' Modes 5 and 6 scan a fixed 25 x 25 position range and cap the child digits at 9,
         ' whatever GameStart.retChildMax returned. Other modes scan ChildMax squared, e.g. 16
@@ -46,29 +46,29 @@ Partial Public Class Form1
             NowCount = ChildMax * ChildMax
         End If
 
-        Dim WB As Boolean = False
+        Dim writeFLG As Boolean = False
 
         For P_Count = 1 To NowCount
-            WB = True
+            writeFLG = True
             ' In modes 5 and 6 only positions whose DiagGroup holds a non-default value are
             ' written. In every other mode each position from 1 to NowCount is written.
             If Valueinit.gGetPuzzl_GameMode = 5 Or Valueinit.gGetPuzzl_GameMode = 6 Then
-                WB = False
+                writeFLG = False
                 If Valueinit.NPinfo(P_Count).DiagGroup <> Nothing Then
-                    WB = True
+                    writeFLG = True
                 End If
             End If
 
-            If WB = True Then
+            If writeFLG = True Then
                 ' The row key is the puzzle ID, the position padded to three digits, and a row
                 ' type. For example, position 7 gives the ID followed by "007" and "00". It is
                 ' concatenated unquoted, so the result must stay a valid numeric literal.
-                PanelChild2 = Valueinit.gGetPuzzl_ID & Format(P_Count, "D3") & "00"
+                npKey = Valueinit.gGetPuzzl_ID & Format(P_Count, "D3") & "00"
 
                 ' There is no column list, so the order of the values below must match the column
                 ' order of the NPINFO table exactly.
                 Strsql = "INSERT INTO NPINFO VALUES ("
-                Strsql = Strsql & PanelChild2 & ","
+                Strsql = Strsql & npKey & ","
                 ' The "?" is bound by position. OLE DB ignores the "@TIME_ID" name, so only the
                 ' order of Parameters.Add calls matters.
                 Strsql = Strsql & "?, 0,"
@@ -115,10 +115,10 @@ Partial Public Class Form1
 
                 ' The second row differs only in type 4 and its key suffix. It reuses the
                 ' ChildSHOW mask built for the type 0 row, so it must be built after that row.
-                PanelChild2 = Valueinit.gGetPuzzl_ID & Format(P_Count, "D3") & "04"
+                npKey = Valueinit.gGetPuzzl_ID & Format(P_Count, "D3") & "04"
 
                 Strsql = "INSERT INTO NPINFO VALUES ("
-                Strsql = Strsql & PanelChild2 & ","
+                Strsql = Strsql & npKey & ","
                 Strsql = Strsql & "?, 4,"
                 Strsql = Strsql & P_Count & ", "
                 If Valueinit.NPinfo(P_Count).PanelNo <> Nothing Then
@@ -155,7 +155,7 @@ Partial Public Class Form1
         cmd.Parameters.AddWithValue("@TIME_ID", Valueinit.gGetPuzzl_ID)
         cmd.CommandText = Strsql
         cmd.ExecuteNonQuery()
-        cmb.Close()
+        dCon.Close()
 
     End Sub
 
@@ -616,12 +616,12 @@ Partial Public Class Form1
     ' データヘッダ内容の表示
     '
     Private Sub DataView_HEAD()
-        Dim RdDataSinki As Integer
-        Dim cmb As OleDbConnection
+        Dim CmpFLG As Integer
+        Dim dCon As OleDbConnection
         Dim StrTimeID As String
         Dim GameMode As Integer
         Dim strMondaiLevel As String
-        Dim strVIP As String
+        Dim strDiagonal As String
         Dim strDate As String
         Dim FncFlg As Integer
         Dim strSQL As String
@@ -643,10 +643,10 @@ Partial Public Class Form1
         Dim TempMark3 As Integer = 0
         Dim strTempMark As String = Nothing
 
-        cmb = New OleDbConnection(Valueinit.gOleConText)
-        cmd = cmb.CreateCommand()
+        dCon = New OleDbConnection(Valueinit.gOleConText)
+        cmd = dCon.CreateCommand()
 
-        RdDataSinki = 0
+        CmpFLG = 0
         StrTimeID = Nothing
         GameMode = 0
         strMondaiLevel = Nothing
@@ -660,7 +660,7 @@ Partial Public Class Form1
 
         strSQL = "select * from GAMEID "
 
-        cmb.Open()
+        dCon.Open()
         cmd.CommandText = strSQL
         DrMy = cmd.ExecuteReader()
 
@@ -669,11 +669,11 @@ Partial Public Class Form1
             XCount = XCount + 1
 
             strTempMark = " "
-            strVIP = " "
+            strDiagonal = " "
 
             StrTimeID = DrMy("TIME_ID")
             NmeID = DrMy("NAME_ID")
-            RdDataSinki = DrMy("CMP_FLG")
+            CmpFLG = DrMy("CMP_FLG")
             GameModeStr = DrMy("GAME_TYPE")
             GameMode = GameModeStr
 
@@ -698,25 +698,25 @@ Partial Public Class Form1
             Select Case GameMode
                 Case 0
                     strMondaiLevel = "9x9"
-                    strVIP = ""
+                    strDiagonal = ""
                 Case 1
                     strMondaiLevel = "9x9"
-                    strVIP = "○"
+                    strDiagonal = "○"
                 Case 2
                     strMondaiLevel = "16x16"
-                    strVIP = ""
+                    strDiagonal = ""
                 Case 3
                     strMondaiLevel = "16x16"
-                    strVIP = "○"
+                    strDiagonal = "○"
                 Case 4
                     strMondaiLevel = "25x25"
-                    strVIP = ""
+                    strDiagonal = ""
                 Case 5
                     strMondaiLevel = "9x9 (4)"
-                    strVIP = ""
+                    strDiagonal = ""
                 Case 6
                     strMondaiLevel = "9x9 (5)"
-                    strVIP = ""
+                    strDiagonal = ""
             End Select
 
             ' "有" appears when any of marks 1–3 is nonzero. MARK_5 is not considered.
@@ -725,7 +725,7 @@ Partial Public Class Form1
             End If
 
 
-            If RdDataSinki <> 0 Then
+            If CmpFLG <> 0 Then
                 strTemp = "○"
             Else
                 strTemp = "未"
@@ -734,13 +734,13 @@ Partial Public Class Form1
             ' GridRowDataGet reads these cells by index: 0 is the name, 3 the completion, 6
             ' TIME_ID, 7 the panel count, 8 the game type and 9–11 the marks. Keep this order in
             ' step with that method.
-            Me.DataGridView1.Rows.Add(NmeID, strMondaiLevel, strVIP, strTemp, strTempMark, strDate, StrTimeID, strPanelCount, GameModeStr, "" & TempMark1, "" & TempMark2, "" & TempMark3)
+            Me.DataGridView1.Rows.Add(NmeID, strMondaiLevel, strDiagonal, strTemp, strTempMark, strDate, StrTimeID, strPanelCount, GameModeStr, "" & TempMark1, "" & TempMark2, "" & TempMark3)
 
         End While
 
         DrMy.Close()
         ' 接続オブジェクトを解放します
-        cmb.Close()
+        dCon.Close()
 
     End Sub
 

@@ -2251,14 +2251,14 @@ Module GameStart
     Public Function PanelCount() As Integer
         Dim wk_Point As Integer = 0
         Dim wkNo As Integer
-        Dim supNo As Integer = 0
+        Dim childMax As Integer = 0
         Dim dummyNo As Integer = 0
 
-        supNo = retChildMax()
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then supNo = 25
+        childMax = retChildMax()
+        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then childMax = 25
 
         wkNo = 0
-        For dummyNo = 1 To (supNo * supNo)
+        For dummyNo = 1 To (childMax * childMax)
             If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
                 If PanelConnectCheck(dummyNo) Then
                     If NPinfo(dummyNo).PanelNo <> 0 Then wkNo = wkNo + 1
@@ -2284,7 +2284,7 @@ Module GameStart
         Dim dr As OleDbDataReader
         Dim cmd As OleDbCommand = dCon.CreateCommand()
         Dim wk_sqlInsert As String = Nothing        'insert SQL文
-        Dim sqllay As String
+        Dim sql As String
         Dim tblMax As Integer = 0
         Dim childMax As Integer = 0
         Dim tgrNo As Integer = 0
@@ -2320,12 +2320,12 @@ Module GameStart
 
 
         ''' DB_open
-        sqllay = "select * from NPINFO "
-        sqllay += "where TIME_ID = ? and MARK = 4 "
+        sql = "select * from NPINFO "
+        sql += "where TIME_ID = ? and MARK = 4 "
         dCon.Open()
 
-        'sqllayコマンド発行'''''
-        cmd.CommandText = sqllay
+        'sqlコマンド発行'''''
+        cmd.CommandText = sql
         ' OLE DB binds "?" by position; the parameter name is not matched. A Nothing ID is sent as
         ' "".
         cmd.Parameters.AddWithValue("@TIME_ID", If(gGetPuzzl_ID, ""))
@@ -2419,7 +2419,7 @@ Module GameStart
         Dim dr As OleDbDataReader
         Dim cmd As OleDbCommand = dCon.CreateCommand()
         Dim wk_sqlInsert As String = Nothing        'insert SQL文
-        Dim sqllay As String
+        Dim sql As String
         Dim tblMax As Integer = 0
         Dim childMax As Integer = 0
         Dim tgrNo As Integer = 0
@@ -2468,12 +2468,12 @@ Module GameStart
         End Select
 
         ''' DB_open
-        sqllay = "select * from NPINFO "
-        sqllay += "where (TIME_ID = ? and " & typeSQL & " ) "
+        sql = "select * from NPINFO "
+        sql += "where (TIME_ID = ? and " & typeSQL & " ) "
         dCon.Open()
 
-        'sqllayコマンド発行'''''
-        cmd.CommandText = sqllay
+        'sqlコマンド発行'''''
+        cmd.CommandText = sql
         cmd.Parameters.AddWithValue("@TIME_ID", If(gGetPuzzl_ID, ""))
         dr = cmd.ExecuteReader
         While dr.Read()
