@@ -37,8 +37,6 @@ Partial Public Class Form1
         Dim dspGra As Graphics                       '表示サーフェス
         Dim dspBrh As SolidBrush                    'ブラシ
         Dim dspBrh2 As SolidBrush                   'ブラシ
-        Dim dspSizwid As Integer                     '幅
-        Dim dspSizHig As Integer                     '高さ
 
         'グラフィックスオブジェクト取得(Image)
         dspGra = Graphics.FromImage(Valueinit.imgPuzz)
@@ -91,8 +89,6 @@ Partial Public Class Form1
         Dim dspBrh As SolidBrush                    'ブラシ
         Dim dspBrh2 As SolidBrush                   'ブラシ
         Dim i As Integer
-        Dim dspWid As Integer                     '幅
-        Dim dspHig As Integer                     '高さ
         Dim dspInterval As Integer             '間隔
 
         'グラフィックスオブジェクト取得(Image)
@@ -191,8 +187,6 @@ Partial Public Class Form1
         Dim dspBrh As SolidBrush                    'ブラシ
         Dim dspBrh2 As SolidBrush                   'ブラシ
         Dim i As Integer
-        Dim dspWid As Integer                     '幅
-        Dim dspHig As Integer                     '高さ
         Dim dspInterval As Integer             '間隔
 
         'グラフィックスオブジェクト取得(Image)

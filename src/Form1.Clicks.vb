@@ -244,16 +244,12 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        Dim keyALT As Boolean = gKeyALT
-        Dim keyCTRL As Boolean = gKeyCTRL
-        Dim keySHIFT As Boolean = gKeySHIFT
         Dim anslistClickFLG As Boolean
-        Dim idx, parentNo, childNo, parentGroup, parentPositionX, parentPositionY, childMax, childOneNo As Integer
+        Dim parentNo, childNo, childMax, childOneNo As Integer
 
         ' Connected puzzles always use 9 candidates per cell.
         childMax = 9
         parentNo = PicClickFirstConnect(posX, posY)
-        idx = 0
         If parentNo = 0 Then '枠外クリックされた時も呼ばれる
             picQst.Refresh()
             Exit Sub
@@ -272,9 +268,6 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        parentGroup = NPinfo(parentNo).PanelGroup
-        parentPositionX = NPinfo(parentNo).PanelPositionX
-        parentPositionY = NPinfo(parentNo).PanelPositionY
         childNo = PicClickChild(parentNo, 9, posX, posY)
 
         anslistClickFLG = False
@@ -317,15 +310,11 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        Dim keyALT As Boolean = gKeyALT
-        Dim keyCTRL As Boolean = gKeyCTRL
-        Dim keySHIFT As Boolean = gKeySHIFT
         Dim anslistClickFLG As Boolean
-        Dim idx, parentNo, childNo, parentGroup, parentPositionX, parentPositionY, childMax, childOneNo As Integer
+        Dim parentNo, childNo, childMax, childOneNo As Integer
         childMax = retChildMax()
 
         parentNo = PicClickFirst(posX, posY, childMax)
-        idx = 0
         ' While the helper window is open every click goes to it, even one outside the grid, so
         ' this test comes before the parentNo = 0 test.
         If gSuppFLG = True Then '
@@ -354,9 +343,6 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        parentGroup = NPinfo(parentNo).PanelGroup
-        parentPositionX = NPinfo(parentNo).PanelPositionX
-        parentPositionY = NPinfo(parentNo).PanelPositionY
         childNo = PicClickChild(parentNo, childMax, posX, posY)
 
         anslistClickFLG = False

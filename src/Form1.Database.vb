@@ -9,13 +9,10 @@ Partial Public Class Form1
         Dim i6 As Integer
         Dim SqlTxt As String
 
-        Dim i4 As Integer
         Dim i5 As Integer
-        Dim npKey As String
 
         Dim tblMax As Integer
         Dim childMax As Integer
-        Dim TempSave As Integer
 
         Dim Datareader As OleDbDataReader
         Dim Command As OleDbCommand
@@ -32,15 +29,12 @@ Partial Public Class Form1
 
         '-----------------
         i6 = 0
-        i4 = 0
         iNo = 0
         '-----------------
         tblMax = 0
         i5 = 0
-        npKey = Nothing
         Dim Str1 As String = Nothing
         Dim Str2 As String = Nothing
-        TempSave = 0
         SqlTxt = Nothing
 
         Dim dCon As New OleDbConnection(gOleConText)
@@ -170,14 +164,10 @@ Partial Public Class Form1
     Public Sub DataUpDate(ByVal compFLG As Boolean)
         Dim iNo As Integer
         '-----------------
-        Dim i3 As Integer
-        Dim i4 As Integer
         Dim TempUpdate As Integer
         Dim SqlTxt As String
         '-----------------
-        Dim i5 As Integer
         Dim i6 As Integer
-        Dim i7 As Integer
         Dim SaveMark As Integer
 
         SaveMark = 0
@@ -194,12 +184,8 @@ Partial Public Class Form1
         End If
 
         '-----------------
-        i7 = 0
-        i3 = 0
-        i4 = 0
         iNo = 0
         '-----------------
-        i5 = 0
         i6 = 0
         Dim tblMax As Integer = 0
         Dim childMax As Integer
@@ -393,7 +379,6 @@ Partial Public Class Form1
         ' The save time to the second becomes TIME_ID, the key every load, update and delete
         ' filters on.
         Dim savetime As String = savedate.ToString("yyMMddHHmmss")
-        Dim GameMode As Integer = 0
         Dim i9 As Integer = 0
         Dim iNo As Integer = 0
         Dim dCon As New OleDbConnection(gOleConText)
@@ -519,7 +504,6 @@ Partial Public Class Form1
         Dim sql As String = Nothing
         Dim savedate As Date = Date.Now
         Dim savetime As String = savedate.ToString("yyMMddHHmmss")
-        Dim GameMode As Integer = 0
         Dim childMax As Integer = 0
         Dim i9 As Integer = 0
         Dim iNo As Integer = 0

@@ -489,7 +489,6 @@ nextLine2:
         Dim wW, hH As Integer '11-4
         Dim xL, yT As Integer
         Dim wL, hT As Integer
-        Dim xL16, yT16 As Integer
 
         wW = 0 : hH = 0
         dspGra = Graphics.FromImage(picQst.Image)
@@ -518,19 +517,13 @@ nextLine2:
                                     ByVal intWidth As Integer, _
                                     ByVal intHeight As Integer)
         Dim x1, x2 As Integer
-        Dim ySamall, yLarge As Integer
-        Dim XwidthAdj, XwidthAdjS As Integer '3-7
-        Dim YHeightAdj, YHeightAdjS As Integer '3-7
-        Dim YHightAdjS As Integer
+        Dim yLarge As Integer
         Dim dspGra As Graphics
         Dim XwidthA As Integer
         Dim XwidthB As Integer
         Dim YHeightA As Integer
         x1 = 0 : x2 = 0
-        ySamall = 0 : yLarge = 0
-        XwidthAdj = 0 : XwidthAdjS = 0
-        YHeightAdj = 0 : YHeightAdjS = 0
-        YHightAdjS = 0
+        yLarge = 0
         dspGra = Graphics.FromImage(imgPuzz)
         XwidthA = 0 : XwidthB = 0 : YHeightA = 0
         ' The insets depend on the game mode. Any mode not listed keeps all three at 0.
@@ -681,7 +674,6 @@ nextLine2:
         Dim hT As Integer = gSuppTBL(childNo).ShowHeight()
         Dim mC As Integer = gSuppTBL(childNo).MarkCheck()
         Dim SpyA As Integer = 0
-        Dim SpyB As Integer = 0
         Dim Spx2A As Integer = 0
         Dim Spy2A As Integer = 0
         ' CreateGraphics paints on the control surface, not into picQst.Image, so the mark is lost

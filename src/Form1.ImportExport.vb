@@ -11,8 +11,6 @@ Partial Public Class Form1
     ''' outside 1 to 21, or for a set number beyond that line's ranges.
     ''' </summary>
     Private Sub ImportSetConnect(lineNo As Integer, SetNo As Integer, PanelNo As Integer)
-        Dim OldTblNo As Integer
-        OldTblNo = 0
         If PanelNo = 0 Then Exit Sub
 
         Select Case gGetPuzzl_GameMode
@@ -315,9 +313,7 @@ Partial Public Class Form1
     End Sub
     '各セット内マーク取り込み
     Private Sub ImportSet(tblNo As Integer, panelNo As Integer)
-        Dim MarkNo As Integer
         Dim ConnectTblno As Integer
-        MarkNo = 0
         ConnectTblno = 0
         ' Entries whose child is not shown are skipped entirely: no panel number is stored and
         ' HanteiMain is not called. panelNo indexes Childinfo, so it must be 0 to 25, and the

@@ -15,7 +15,6 @@ Partial Public Class Form1
         Dim P_Count As Integer = 0
         Dim npKey As String
         Dim ChildCount As Integer
-        Dim ChildCount2 As Integer = 0
         Dim NowCount As Integer
         Dim ChildSHOW As String
         Dim ChildSHOW2 As String
@@ -623,18 +622,11 @@ Partial Public Class Form1
         Dim strMondaiLevel As String
         Dim strDiagonal As String
         Dim strDate As String
-        Dim FncFlg As Integer
         Dim strSQL As String
         Dim cmd As OleDbCommand
         Dim DrMy As OleDbDataReader
-        Dim XCount As Integer = 0
         Dim NmeID As String = Nothing
-        Dim NameStr As String = Nothing
         Dim strTemp As String = Nothing
-        Dim strAns As String = Nothing
-        Dim intMark1 As Integer = 0
-        Dim intMark2 As Integer = 0
-        Dim intMark3 As Integer = 0
         Dim strPanelCount As String = Nothing
         Dim pntTemp As Integer = 0
         Dim GameModeStr As String = Nothing
@@ -651,9 +643,7 @@ Partial Public Class Form1
         GameMode = 0
         strMondaiLevel = Nothing
         strDate = Nothing
-        FncFlg = 0
         strSQL = Nothing
-        XCount = 0
 
         GridAllEraze()
 
@@ -666,7 +656,6 @@ Partial Public Class Form1
 
         While DrMy.Read
 
-            XCount = XCount + 1
 
             strTempMark = " "
             strDiagonal = " "
@@ -689,7 +678,6 @@ Partial Public Class Form1
             ' The panel count shown is TEMP plus the three marks.
             PCount = pntTemp + TempMark1 + TempMark2 + TempMark3
 
-            strAns = Nothing
 
             strPanelCount = PCount
 

@@ -166,9 +166,8 @@ Partial Public Class Form1
     '------------------------------------------------
     Private Sub DispQST16Connect()
 
-        Dim ii, i, x, y As Integer
+        Dim ii, i As Integer
         Dim XX, YY, W, H As Integer
-        Dim MarkCheck As Boolean
 
 
         ' This runs over all 625 slots rather than a per-grid count, so NPinfo must hold at least
@@ -187,7 +186,6 @@ Partial Public Class Form1
                     YY = NPinfo(ii).ShowY
                     W = NPinfo(ii).ShowWidth
                     H = NPinfo(ii).ShowHeight
-                    MarkCheck = False
                     ' A placed number is drawn as given, with its lock state. Candidates are drawn
                     ' only when the cell holds no number.
                     DrawNoQST16N(NPinfo(ii).PanelNo, XX, YY, W, H, True, NPinfo(ii).PnlLock)
@@ -200,7 +198,6 @@ Partial Public Class Form1
                                 YY = NPinfo(ii).Childinfo(i).ShowY
                                 W = NPinfo(ii).Childinfo(i).ShowWidth
                                 H = NPinfo(ii).Childinfo(i).ShowHeight
-                                MarkCheck = False
                                 DrawNoQST16N(i, XX, YY, W, H, False, False)
 
                                 If NPinfo(ii).Childinfo(i).MarkCheck = 1 Then
@@ -224,9 +221,8 @@ NextMng1:
 
     Private Sub DispQST16(ByVal ChildMax As Integer)
 
-        Dim ii, i, j As Integer
-        Dim x, y, XX, YY, W, H As Integer
-        Dim MarkCheck As Boolean
+        Dim ii, i As Integer
+        Dim XX, YY, W, H As Integer
         Dim max As Integer
         ' The cell count is ChildMax squared, giving 81, 256 or 625. These cells are numbered
         ' contiguously from 1, unlike the connect layouts.
@@ -241,7 +237,6 @@ NextMng1:
                     YY = NPinfo(ii).ShowY
                     W = NPinfo(ii).ShowWidth
                     H = NPinfo(ii).ShowHeight
-                    MarkCheck = False
                     DrawNoQST16N(NPinfo(ii).PanelNo, XX, YY, W, H, True, NPinfo(ii).PnlLock)
                 Else
                     ' Candidates run from 1 to ChildMax. MarkCheck 1 adds a circle and 2 adds an
@@ -253,7 +248,6 @@ NextMng1:
                                 YY = NPinfo(ii).Childinfo(i).ShowY
                                 W = NPinfo(ii).Childinfo(i).ShowWidth
                                 H = NPinfo(ii).Childinfo(i).ShowHeight
-                                MarkCheck = False
                                 DrawNoQST16N(i, XX, YY, W, H, False, False)
 
                                 If .MarkCheck = 1 Then
@@ -311,7 +305,7 @@ NextMng1:
     End Sub
 
     Public Sub Disp9x9LineBConnect5()
-        Dim x, y, w, h, i As Integer
+        Dim x, y, w, h As Integer
         Dim MyGraphics As Graphics
         Dim MyPen As Pen
         x = 0 : y = 0 : w = 0 : h = 0
@@ -361,7 +355,7 @@ NextMng1:
     End Sub
 
     Public Sub Disp9x9LineBConnect4()
-        Dim x, y, w, h, i As Integer
+        Dim x, y, w, h As Integer
         Dim MyGraphics As Graphics
         Dim MyPen As Pen
         x = 0 : y = 0 : w = 0 : h = 0
@@ -400,9 +394,7 @@ NextMng1:
     End Sub
 
     Private Sub Disp9x9LineConnect5()
-        Dim x, y, w, h, i As Integer
         Dim MyGraphics As Graphics
-        Dim MyPen As Pen
         Dim x1 As Integer = 0
         Dim x2 As Integer = 0
         Dim y1 As Integer = 0

@@ -180,9 +180,6 @@ Module GameStart
         Dim dummyNo As Integer = 0
         Dim Hei As Integer = 0
         Dim Wd As Integer = 0
-        Dim wk_X As Integer = 0
-        Dim wk_Y As Integer = 0
-        Dim wk_cut As Integer = 0
         Dim wk_G As Boolean = False
         Dim wk_child_X As Integer
         Dim wk_child_Y As Integer
@@ -307,8 +304,6 @@ Module GameStart
         Next dummyNo
 
         '子要素の座標設定
-        wk_X = 0
-        wk_Y = 0
         wk_G = False
         For dummyNo = 1 To 625
             wk_G = False
@@ -378,9 +373,6 @@ Module GameStart
         Dim dummyNo As Integer = 0
         Dim Hei As Integer = 0
         Dim Wd As Integer = 0
-        Dim wk_X As Integer = 0
-        Dim wk_Y As Integer = 0
-        Dim wk_cut As Integer = 0
         Dim wk_G As Boolean = False
         Dim wk_child_X As Integer
         Dim wk_child_Y As Integer
@@ -498,8 +490,6 @@ Module GameStart
         Next dummyNo
 
         '子要素の座標設定
-        wk_X = 0
-        wk_Y = 0
         wk_G = False
         For dummyNo = 1 To 625
             wk_G = False
@@ -572,20 +562,10 @@ Module GameStart
         Dim Wd As Integer = 0
         Dim wk_X As Integer = 0
         Dim wk_Y As Integer = 0
-        Dim wk_cut As Integer = 0
-        Dim wk_G As Boolean = False
         Dim wk_child_X As Integer
         Dim wk_child_Y As Integer
-        Dim titleX As Integer = 0
-        Dim titleY As Integer = 0
-        Dim panelG As Integer = 0
         Dim wB As Integer = 0
-        Dim Gx As Integer = 0
-        Dim Gy As Integer = 0
-        Dim setX As Integer = 0
-        Dim setY As Integer = 0
 
-        Dim tbl_No As Integer = 0
 
         Wd = 45
         Hei = 45
@@ -630,7 +610,6 @@ Module GameStart
 
         '●X座標一括設定
         'タイトルX
-        titleX = 0
 
         For dummyNo = 2 To 9
             Select Case dummyNo
@@ -689,8 +668,6 @@ Module GameStart
             End Select
         Next dummyNo
 
-        Dim wk_X1 As Integer
-        Dim wk_Y1 As Integer
         '子要素の座標設定
         For dummyNo = 1 To 81
             wk_Y = Int((dummyNo - 1) / 9) + 1
@@ -766,9 +743,7 @@ Module GameStart
         Dim supNo As Integer = 0
         Dim wk_child_X As Integer = 0
         Dim wk_child_Y As Integer = 0
-        Dim wB As Integer = 0
         Dim bW As Integer = 0
-        Dim pB As Integer = 0
 
         ' The width must match the layout routines: 45 for modes 0 and 1, 36 for the linked
         ' boards. Example at 45: slot 6 is at (30,15).
@@ -829,10 +804,8 @@ Module GameStart
         Dim supNo As Integer = 0
         Dim wk_child_X As Integer = 0
         Dim wk_child_Y As Integer = 0
-        Dim wB As Integer = 0
         Dim bW As Integer = 0
         Dim bH As Integer = 0
-        Dim pB As Integer = 0
 
 
         bW = 48
@@ -903,10 +876,8 @@ Module GameStart
         Dim supNo As Integer = 0
         Dim wk_child_X As Integer = 0
         Dim wk_child_Y As Integer = 0
-        Dim wB As Integer = 0
         Dim bW As Integer = 0
         Dim bH As Integer = 0
-        Dim pB As Integer = 0
 
 
         bW = 48
@@ -1428,7 +1399,6 @@ Module GameStart
     Public Sub HanteiMain(ByVal srcNo As Integer)
         Dim tblMax As Integer = 0
         Dim childMax As Integer = 0
-        Dim connectFLG As Boolean = False
 
         Select Case gGetPuzzl_GameMode
             Case 0
@@ -1437,14 +1407,12 @@ Module GameStart
             Case 1
                 tblMax = 81
                 childMax = 9
-                connectFLG = True
             Case 2
                 tblMax = 256
                 childMax = 16
             Case 3
                 tblMax = 256
                 childMax = 16
-                connectFLG = True
             Case 4
                 tblMax = 625
                 childMax = 25
@@ -1466,7 +1434,6 @@ Module GameStart
     ''' </summary>
     Public Function ConnectPzzl_SorceToMeta(ByVal TargetNo As Integer) As Integer
         Dim wkConectadr As Integer = 0
-        Dim Connect_ON_FLG As Boolean = False
         Dim TargetDiag As Integer = 0
         Dim TargetPanel As Integer = 0
 
@@ -1593,12 +1560,10 @@ Module GameStart
         'カスタマイズここから
         target_Meta = NPinfo(trgNo).PanelGroup
         target_G = NPinfo(trgNo).DiagGroup
-        Dim flg As Integer = 0
         ' ConnectNo is the twin of trgNo when trgNo lies in a shared box, otherwise 0. Every
         ' candidate struck from trgNo is struck from the twin too, so both copies of a shared cell
         ' carry the constraints of both grids.
         ConnectNo = ConnectPzzl_SorceToMeta(trgNo)
-        flg = 0
         For dummyNo = 1 To 625
             If NPinfo(dummyNo).DiagGroup = target_G Then
                 If NPinfo(dummyNo).PanelGroup = target_Meta And dummyNo <> trgNo Then
@@ -1608,11 +1573,6 @@ Module GameStart
                         NPinfo(trgNo).Childinfo(NPinfo(dummyNo).PanelNo).ShowFLG = False
                         If ConnectNo <> 0 Then
                             NPinfo(ConnectNo).Childinfo(NPinfo(dummyNo).PanelNo).ShowFLG = False
-                        End If
-                        If (trgNo = 167 Or ConnectNo = 167) Then
-                            If NPinfo(167).Childinfo(1).ShowFLG = False Then
-                                flg = 0
-                            End If
                         End If
                     End If
                 End If
@@ -1641,18 +1601,13 @@ Module GameStart
     Private Sub HanteiMainAllSetYConnect(ByVal trgNo As Integer)
         Dim dummyNo As Integer = 0
         Dim target_Y As Integer = 0
-        Dim target_Meta As Integer = 0
         Dim target_G As Integer = 0
         Dim ConnectNo As Integer = 0
-        Dim flg As Integer = 0
 
         'カスタマイズここから
         target_Y = NPinfo(trgNo).PanelPositionY
-        flg = 0
         target_G = NPinfo(trgNo).DiagGroup
-        target_Meta = NPinfo(trgNo).PanelGroup
         ConnectNo = ConnectPzzl_SorceToMeta(trgNo)
-        flg = 0
         For dummyNo = 1 To 625
             If NPinfo(dummyNo).DiagGroup = target_G Then
                 If NPinfo(dummyNo).PanelPositionY = target_Y And dummyNo <> trgNo Then
@@ -1660,11 +1615,6 @@ Module GameStart
                         NPinfo(trgNo).Childinfo(NPinfo(dummyNo).PanelNo).ShowFLG = False
                         If ConnectNo <> 0 Then
                             NPinfo(ConnectNo).Childinfo(NPinfo(dummyNo).PanelNo).ShowFLG = False
-                        End If
-                        If (trgNo = 167 Or ConnectNo = 167) Then
-                            If NPinfo(167).Childinfo(1).ShowFLG = False Then
-                                flg = 0
-                            End If
                         End If
                     End If
                 End If
@@ -1676,18 +1626,13 @@ Module GameStart
     Private Sub HanteiMainAllSetXConnect(ByVal trgNo As Integer)
         Dim dummyNo As Integer = 0
         Dim target_X As Integer = 0
-        Dim target_Meta As Integer = 0
         Dim target_G As Integer = 0
         Dim ConnectNo As Integer = 0
-        Dim flg As Integer = 0
 
         'カスタマイズここから
         target_X = NPinfo(trgNo).PanelPositionX
-        flg = 0
         target_G = NPinfo(trgNo).DiagGroup
-        target_Meta = NPinfo(trgNo).PanelGroup
         ConnectNo = ConnectPzzl_SorceToMeta(trgNo)
-        flg = 0
         For dummyNo = 1 To 625
             If NPinfo(dummyNo).DiagGroup = target_G Then
                 If NPinfo(dummyNo).PanelPositionX = target_X And dummyNo <> trgNo Then
@@ -1695,11 +1640,6 @@ Module GameStart
                         NPinfo(trgNo).Childinfo(NPinfo(dummyNo).PanelNo).ShowFLG = False
                         If ConnectNo <> 0 Then
                             NPinfo(ConnectNo).Childinfo(NPinfo(dummyNo).PanelNo).ShowFLG = False
-                        End If
-                        If (trgNo = 167 Or ConnectNo = 167) Then
-                            If NPinfo(167).Childinfo(1).ShowFLG = False Then
-                                flg = 0
-                            End If
                         End If
                     End If
                 End If
@@ -2211,7 +2151,6 @@ Module GameStart
         Dim wkFLG As Boolean = False
         Dim targetDiagNo As Integer = 0
         Dim targetPanelNo As Integer = 0
-        Dim conectNo As Integer = 0
 
 
         targetDiagNo = NPinfo(tgrNo).DiagGroup
@@ -2249,7 +2188,6 @@ Module GameStart
     ''' shared cell once through PanelConnectCheck.
     ''' </summary>
     Public Function PanelCount() As Integer
-        Dim wk_Point As Integer = 0
         Dim wkNo As Integer
         Dim childMax As Integer = 0
         Dim dummyNo As Integer = 0
@@ -2283,15 +2221,10 @@ Module GameStart
         Dim j As Integer = 0
         Dim dr As OleDbDataReader
         Dim cmd As OleDbCommand = dCon.CreateCommand()
-        Dim wk_sqlInsert As String = Nothing        'insert SQL文
         Dim sql As String
         Dim tblMax As Integer = 0
         Dim childMax As Integer = 0
-        Dim tgrNo As Integer = 0
-        Dim tblNo As Integer = 0
         Dim wkNo As Integer = 0
-        Dim tgrGroup As Integer = 0
-        Dim tgrIdo As Integer = 0
 
         wk_ChildFLG = Nothing
         wk_ChildMark = Nothing
@@ -2418,15 +2351,10 @@ Module GameStart
         Dim j As Integer = 0
         Dim dr As OleDbDataReader
         Dim cmd As OleDbCommand = dCon.CreateCommand()
-        Dim wk_sqlInsert As String = Nothing        'insert SQL文
         Dim sql As String
         Dim tblMax As Integer = 0
         Dim childMax As Integer = 0
-        Dim tgrNo As Integer = 0
-        Dim tblNo As Integer = 0
         Dim wkNo As Integer = 0
-        Dim tgrGroup As Integer = 0
-        Dim tgrIdo As Integer = 0
         Dim typeSQL As String = Nothing
 
         wk_ChildFLG = Nothing
@@ -2572,7 +2500,6 @@ Module GameStart
     Public Function PicClickFirst(ByVal clickX As Integer, ByVal clickY As Integer, ByVal childMax As Integer) As Integer
         Dim Gx As Integer = 0
         Dim Gy As Integer = 0
-        Dim dummyNo As Integer = 0
         Dim supNo As Integer = 0
 
         Gx = 0
@@ -2616,12 +2543,9 @@ Module GameStart
     End Function
     Public Function PicClickChild(ByVal parentNo As Integer, ByVal childMax As Integer, ByVal posX As Integer, ByVal posY As Integer) As Integer
         Dim Gx As Integer = 0
-        Dim Gy As Integer = 0
-        Dim dummyNo As Integer = 0
         Dim supNo As Integer = 0
 
         Gx = 0
-        Gy = 0
         ' Neighbouring candidates share an edge (e.g. 0..15 and 15..30), so with inclusive tests
         ' the lower index wins.
         For supNo = 1 To childMax
@@ -2656,7 +2580,6 @@ Module GameStart
     ''' </summary>
     Public Sub Hint16x16(ByRef parentNo As Integer, ByRef sendChild As Integer, ByRef sendB As String)
         Dim newSTR As String = Nothing
-        Dim firstNo As Integer = 0
         Dim Bchk As Boolean = False
         Dim i As Integer = 0
         Dim k As Integer = 0
@@ -2840,7 +2763,6 @@ Module GameStart
     ''' </summary>
     Public Sub Hint25x25(ByRef parentNo As Integer, ByRef sendChild As Integer, ByRef sendB As String)
         Dim newSTR As String = Nothing
-        Dim firstNo As Integer = 0
         Dim Bchk As Boolean = False
         Dim i As Integer = 0
         Dim k As Integer = 0
@@ -3020,12 +2942,9 @@ Module GameStart
         Dim encode As Encoding
         Dim aryWk() As String
 
-        Dim lineCnt As Integer = 0
-        Dim wk_s As String = Nothing
 
         dummyNo = 0
         maxNo = 0
-        wk_s = Nothing
         Select Case gGetPuzzl_GameMode
             Case 0 To 1
                 maxNo = 9
@@ -3180,7 +3099,6 @@ Module GameStart
     Private Function ExportSave_TblConnect5(ByVal lineCnt As Integer) As String
         Dim wStr As String = Nothing
         Dim wNo As Integer = 0
-        Dim sFL As String = Nothing
 
         Select Case lineCnt
             Case 1 To 6
