@@ -9,14 +9,14 @@ Public Class NphClass
         ' Modes 0 and 1 use 9 per side, 2 and 3 use 16, and 4 uses 25. Any other mode leaves both
         ' values at 0.
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 x_Num = 9 'サイズ
                 ' Total cells are the side squared, for example 9 × 9 = 81.
                 x_Sq = 81 '総升数
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 x_Num = 16 'サイズ
                 x_Sq = 256 '総升数
-            Case 4
+            Case cQ25x25
                 x_Num = 25 'サイズ
                 x_Sq = 625 '総升数
         End Select

@@ -329,7 +329,7 @@ Partial Public Class Form1
         Next
         ' In game mode 1, two diagonals are drawn corner to corner across the rectangle bounded by
         ' the gDisp coordinates.
-        If Valueinit.gGetPuzzl_GameMode = 1 Then
+        If Valueinit.gGetPuzzl_GameMode = cQ9x9Diagonal Then
             dspGra.DrawLine(Pens.Black, Valueinit.gDispX1, Valueinit.gDispY1, Valueinit.gDispX2, Valueinit.gDispY2)
             dspGra.DrawLine(Pens.Black, Valueinit.gDispX1, Valueinit.gDispY2, Valueinit.gDispX2, Valueinit.gDispY1)
         End If

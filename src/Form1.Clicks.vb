@@ -361,7 +361,7 @@ Partial Public Class Form1
         End If
         ' On the 25 by 25 grid a plain left click opens the helper window instead of acting on a
         ' candidate. The single-candidate case above is handled first.
-        If gGetPuzzl_GameMode = 4 And inputMode = 0 Then '１９路解答できるように
+        If gGetPuzzl_GameMode = cQ25x25 And inputMode = 0 Then '１９路解答できるように
             If gSupportOneClickFLG = False And gSuppFLG = False Then
                 gSTOP = True
                 Call SuppWindow(parentNo)
@@ -479,7 +479,7 @@ Partial Public Class Form1
             If inputMode = 1 Then '右クリックの場合　
                 If NPinfo(ParentNo).PanelNo <> 0 Then '表示してある数字の場合消す
                     NPinfo(ParentNo).PanelNo = 0
-                    If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                    If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                         ' Modes 5 and 6 mirror every change into the matching meta cell. A result
                         ' of 0 means there is no such cell.
                         parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)
@@ -494,7 +494,7 @@ Partial Public Class Form1
                     picQst.Refresh()
                 ElseIf NPinfo(ParentNo).Childinfo(ChildNo).MarkCheck <> 0 Then    '表示して無い数字
                     NPinfo(ParentNo).Childinfo(ChildNo).MarkCheck = 0
-                    If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                    If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                         parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)  '印にしたパズルに対応するメタパズルの親Noを返す
                         If parentNoMeta <> 0 Then
                             NPinfo(parentNoMeta).Childinfo(ChildNo).MarkCheck = 0 '対応する少ないケースに印を付ける
@@ -510,7 +510,7 @@ Partial Public Class Form1
                     If NPinfo(ParentNo).PanelNo = 0 Then
                         gSupportOneClickFLG = False
                         NPinfo(ParentNo).PanelNo = ChildNo
-                        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                             parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)  '印にしたパズルに対応するメタパズルの親Noを返す
                             If parentNoMeta <> 0 Then
                                 NPinfo(parentNoMeta).PanelNo = ChildNo
@@ -524,7 +524,7 @@ Partial Public Class Form1
                 ElseIf NPinfo(ParentNo).Childinfo(ChildNo).MarkCheck = 0 Then    'その他の場合 
                     If rbtMarkMaru.Checked = True Then
                         NPinfo(ParentNo).Childinfo(ChildNo).MarkCheck = 1
-                        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                             parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)  '印にしたパズルに対応するメタパズルの親Noを返す
                             If parentNoMeta <> 0 Then
                                 NPinfo(parentNoMeta).Childinfo(ChildNo).MarkCheck = 1 '対応する少ないケースに印を付ける
@@ -533,7 +533,7 @@ Partial Public Class Form1
                     End If
                     If rbtMarkEQU.Checked = True Then
                         NPinfo(ParentNo).Childinfo(ChildNo).MarkCheck = 2
-                        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                             parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)  '印にしたパズルに対応するメタパズルの親Noを返す
                             If parentNoMeta <> 0 Then
                                 NPinfo(parentNoMeta).Childinfo(ChildNo).MarkCheck = 2 '対応する少ないケースに印を付ける
@@ -549,7 +549,7 @@ Partial Public Class Form1
 
             If inputMode = 1 Then '解答モードでない場合 右クリックの場合　
                 NPinfo(ParentNo).PanelNo = 0
-                If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                     parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)
                     If parentNoMeta <> 0 Then
                         NPinfo(parentNoMeta).PanelNo = 0
@@ -561,7 +561,7 @@ Partial Public Class Form1
                 picQst.Refresh()
             Else    '左クリックの場合　解答パネル位置に入れる
                 NPinfo(ParentNo).PanelNo = ChildNo
-                If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+                If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                     parentNoMeta = ConnectPzzl_SorceToMeta(ParentNo)
                     If parentNoMeta <> 0 Then
                         NPinfo(parentNoMeta).PanelNo = ChildNo
@@ -634,7 +634,7 @@ Partial Public Class Form1
         Next
 
         '線の描画
-        If gGetPuzzl_GameMode = 5 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Then
             Call Disp9x9LineConnect4()
             Call Disp9x9LineBConnect4()
         Else
@@ -643,7 +643,7 @@ Partial Public Class Form1
         End If
     End Sub
     Public Sub PanelRemakeN() 'OKwrk
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
             Call PanelRemakeNConnect()
             Exit Sub
         End If
@@ -659,11 +659,11 @@ Partial Public Class Form1
         ' Mode 4 uses 25 candidates on a 25 by 25 grid. Any other mode leaves tblMax at 0, so
         ' nothing is redrawn.
         Select Case gGetPuzzl_GameMode
-            Case Is = 0, 1            '9x9問題の場合
+            Case Is = cQ9x9, cQ9x9Diagonal            '9x9問題の場合
                 tblMax = 9
-            Case Is = 2, 3            '16x16問題の場合
+            Case Is = cQ16x16, cQ16x16Diagonal            '16x16問題の場合
                 tblMax = 16
-            Case Is = 4             '19x19問題の場合
+            Case Is = cQ25x25             '19x19問題の場合
                 tblMax = 25
         End Select
 
@@ -694,11 +694,11 @@ Partial Public Class Form1
         '線の描画
         Select Case gGetPuzzl_GameMode
             ' Lines are drawn after the cells so that no refill covers them.
-            Case Is = 0, 1            '9x9問題の場合
+            Case Is = cQ9x9, cQ9x9Diagonal            '9x9問題の場合
                 Call Disp9x9LineN()
-            Case Is = 2, 3            '16x16問題の場合
+            Case Is = cQ16x16, cQ16x16Diagonal            '16x16問題の場合
                 Call Disp16x16LineN()
-            Case Is = 4             '19x19問題の場合
+            Case Is = cQ25x25             '19x19問題の場合
                 Call Disp25x25LineN()
         End Select
 
@@ -753,7 +753,7 @@ Partial Public Class Form1
         cellW = 0 : cellH = 0
         wariaiY = 0 : wariaiHint = 0
         Select Case gGetPuzzl_GameMode
-            Case Is = 0, 1 '9Ｘ9路  3×3のグループ 0+ 1-
+            Case Is = cQ9x9, cQ9x9Diagonal '9Ｘ9路  3×3のグループ 0+ 1-
                 ' Odd groups get the cell colour and even groups the hint colour. Unlisted modes
                 ' and groups fall to the hint colour.
                 If panelGroup Mod 2 = 1 Then    '2-     1+
@@ -762,7 +762,7 @@ Partial Public Class Form1
                     backCOLOR = 2
                 End If
                 wariaiY = 4
-            Case Is = 2, 3 '16Ｘ16路 4×4のグループ
+            Case Is = cQ16x16, cQ16x16Diagonal '16Ｘ16路 4×4のグループ
                 Select Case panelGroup
                     Case 1, 3, 6, 8, 9, 11, 14, 16 '0+
                         backCOLOR = 1
@@ -770,7 +770,7 @@ Partial Public Class Form1
                         backCOLOR = 2
                 End Select
                 wariaiY = 4
-            Case Is = 4 '3×3のグループ 0+ 1-
+            Case Is = cQ25x25 '3×3のグループ 0+ 1-
                 If panelGroup Mod 2 = 1 Then    '2-     1+
                     backCOLOR = 1
                 Else
@@ -778,7 +778,7 @@ Partial Public Class Form1
                 End If
                 wariaiHint = 1
                 wariaiY = 1
-            Case Is = 5, 6
+            Case Is = cQ9x9Connect4, cQ9x9Connect5
                 If NPinfo(srcNo).PanelBackColor = 0 Then '0+ 1- 2+
                     backCOLOR = 1
                 Else
@@ -804,7 +804,7 @@ Partial Public Class Form1
         End If
         ' Modes 1 and 3 redraw the two crossing lines between the corners gDispX1, gDispY1 and
         ' gDispX2, gDispY2, because the fill can cover them.
-        If gGetPuzzl_GameMode = 1 Or gGetPuzzl_GameMode = 3 Then
+        If gGetPuzzl_GameMode = cQ9x9Diagonal Or gGetPuzzl_GameMode = cQ16x16Diagonal Then
             g.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2)
             g.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
@@ -869,7 +869,7 @@ Partial Public Class Form1
     Private Sub DispPanelCount(ByRef pnlCnt As Integer)
         Dim childMax As Integer = retChildMax()
         Dim tblMax As Integer = childMax * childMax
-        Dim connectFLG As Boolean = (gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6)
+        Dim connectFLG As Boolean = (gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5)
         Dim cellCnt As Integer = 0
         Dim noCnt(25) As Integer  'noCnt(0) counts the empty cells
         Dim i As Integer
@@ -911,7 +911,7 @@ Partial Public Class Form1
         Dim tblMax As Integer = childMax * childMax
         Dim i, j As Integer
 
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then tblMax = 625
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then tblMax = 625
         For i = 1 To tblMax
             If NPinfo(i).PanelNo = 0 Then
                 For j = 1 To childMax

@@ -45,12 +45,12 @@ Partial Public Class Form1
         ' and 25, 5/6 give 625 and 9. Any other mode leaves both 0, so no marks are read and no
         ' child positions are set.
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 tblMax = 81
                 childMax = 9
-            Case 2, 3 : tblMax = 256 : childMax = 16
-            Case 4 : tblMax = 625 : childMax = 25
-            Case 5, 6 : tblMax = 625 : childMax = 9
+            Case cQ16x16, cQ16x16Diagonal : tblMax = 256 : childMax = 16
+            Case cQ25x25 : tblMax = 625 : childMax = 25
+            Case cQ9x9Connect4, cQ9x9Connect5 : tblMax = 625 : childMax = 9
         End Select
 
 
@@ -202,12 +202,12 @@ Partial Public Class Form1
         Command = dCon.CreateCommand()
 
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 tblMax = 81
                 childMax = 9
-            Case 2, 3 : tblMax = 256 : childMax = 16
-            Case 4 : tblMax = 625 : childMax = 25
-            Case 5, 6 : tblMax = 625 : childMax = 9
+            Case cQ16x16, cQ16x16Diagonal : tblMax = 256 : childMax = 16
+            Case cQ25x25 : tblMax = 625 : childMax = 25
+            Case cQ9x9Connect4, cQ9x9Connect5 : tblMax = 625 : childMax = 9
         End Select
 
         Select Case SaveMark
@@ -248,7 +248,7 @@ Partial Public Class Form1
             writeFLG = True
             ' Modes 5 and 6 store only cells whose DiagGroup is not 0, matching what
             ' DataWriteConnect writes when the game is created.
-            If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+            If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
 
                 writeFLG = False
                 If NPinfo(iNo).DiagGroup <> 0 Then
@@ -493,7 +493,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub DataWrite()
 
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
             DataWriteConnect()
             Exit Sub
         End If
@@ -525,11 +525,11 @@ Partial Public Class Form1
         ' For an unknown mode childMax stays 0, so the GAMEID row is still inserted but no cell rows
         ' are written.
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 childMax = 9
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 childMax = 16
-            Case 4
+            Case cQ25x25
                 childMax = 25
         End Select
 

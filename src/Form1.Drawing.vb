@@ -43,7 +43,7 @@ nextLine2:
         Next 'ii
         ' Only in game mode 1 are the two diagonals of the gDisp rectangle drawn, crossing as an
         ' X.
-        If gGetPuzzl_GameMode = 1 Then
+        If gGetPuzzl_GameMode = cQ9x9Diagonal Then
             dspGra.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
             dspGra.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
@@ -135,7 +135,7 @@ nextLine2:
         Next 'ii
 
         ' For 16x16 the X is drawn in game mode 3, where 9x9 uses mode 1.
-        If gGetPuzzl_GameMode = 3 Then
+        If gGetPuzzl_GameMode = cQ16x16Diagonal Then
             dspGra.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
             dspGra.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
@@ -222,7 +222,7 @@ nextLine:
 nextLine2:
         Next 'ii
 
-        If gGetPuzzl_GameMode = 3 Then
+        If gGetPuzzl_GameMode = cQ16x16Diagonal Then
             dspGra.DrawLine(Pens.Black, gDispX1, gDispY1, gDispX2, gDispY2) ''11-1 MODE
             dspGra.DrawLine(Pens.Black, gDispX1, gDispY2, gDispX2, gDispY1)
         End If
@@ -528,17 +528,17 @@ nextLine2:
         XwidthA = 0 : XwidthB = 0 : YHeightA = 0
         ' The insets depend on the game mode. Any mode not listed keeps all three at 0.
         Select Case gGetPuzzl_GameMode()
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 XwidthA = 2
                 XwidthB = -5
                 YHeightA = -2
 
-            Case 2, 3, 5, 6
+            Case cQ16x16, cQ16x16Diagonal, cQ9x9Connect4, cQ9x9Connect5
                 XwidthA = 1
                 XwidthB = -5
                 YHeightA = -2
 
-            Case 4
+            Case cQ25x25
                 XwidthA = 1
                 XwidthB = -5
                 YHeightA = 0
@@ -603,20 +603,20 @@ nextLine2:
         Dim YHeightD As Integer = 0
         Dim YHeightE As Integer = 0
         Select Case gGetPuzzl_GameMode()
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 XwidthD = 3
                 XwidthE = 6
                 YHeightD = 3
                 YHeightE = 7
 
 
-            Case 2, 3, 5, 6
+            Case cQ16x16, cQ16x16Diagonal, cQ9x9Connect4, cQ9x9Connect5
                 XwidthD = 1
                 XwidthE = 5
                 YHeightD = 1
                 YHeightE = 5
 
-            Case 4
+            Case cQ25x25
                 XwidthD = 2
                 XwidthE = 5
                 YHeightD = 2

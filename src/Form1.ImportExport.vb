@@ -14,7 +14,7 @@ Partial Public Class Form1
         If PanelNo = 0 Then Exit Sub
 
         Select Case gGetPuzzl_GameMode
-            Case Is = 5 '4つ並べ
+            Case Is = cQ9x9Connect4 '4つ並べ
                 Select Case lineNo
                     Case 1
                         If SetNo < 10 Then
@@ -147,7 +147,7 @@ Partial Public Class Form1
                         End If
                 End Select
 
-            Case Is = 6
+            Case Is = cQ9x9Connect5
 
 
                 Select Case lineNo
@@ -320,7 +320,7 @@ Partial Public Class Form1
         ' entry must have been through Initialize.
         If NPinfo(tblNo).Childinfo(panelNo).ShowFLG = True Then
             NPinfo(tblNo).PanelNo = panelNo
-            If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then '4つならべ
+            If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then '4つならべ
                 ' In the connect modes, the mapped table gets the same panel number when
                 ' ConnectPzzl_SorceToMeta returns non-zero. HanteiMain still runs for the source
                 ' table only.
@@ -364,7 +364,7 @@ Partial Public Class Form1
             tabst = Mid(trimSt, ii, 1)
             Select Case tabst
                 Case Is = "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
-                    If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then '4並べ
+                    If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then '4並べ
                         res = res & tabst
                     Else
                         ' With childMax 9, each digit becomes a two-character cell, so "5 3" gives
@@ -389,7 +389,7 @@ Partial Public Class Form1
         ' Connect modes return the digits unpadded, so their length follows the line. Otherwise
         ' the result is padded with "0" or cut to exactly childMax * 2 characters: childMax 9 and
         ' "0503" give "0503" plus fourteen zeros.
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
             'なにもしない
         Else
             If res <> "" Then res = Mid(res & StrDup(childMax * 2, "0"), 1, childMax * 2)
@@ -414,7 +414,7 @@ Partial Public Class Form1
             st = GetLineData(line, childMax)
             If st = "" Then Continue For
             lineNo = lineNo + 1
-            If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+            If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                 For i = 1 To st.Length
                     ImportSetConnect(lineNo, i, CInt(Mid(st, i, 1)))
                 Next i

@@ -38,7 +38,7 @@ Partial Public Class Form1
         ' Modes 5 and 6 scan a fixed 25 x 25 position range and cap the child digits at 9,
         ' whatever GameStart.retChildMax returned. Other modes scan ChildMax squared, e.g. 16
         ' gives 256 positions.
-        If Valueinit.gGetPuzzl_GameMode = 5 Or Valueinit.gGetPuzzl_GameMode = 6 Then
+        If Valueinit.gGetPuzzl_GameMode = cQ9x9Connect4 Or Valueinit.gGetPuzzl_GameMode = cQ9x9Connect5 Then
             NowCount = 25 * 25
             ChildMax = 9
         Else
@@ -51,7 +51,7 @@ Partial Public Class Form1
             writeFLG = True
             ' In modes 5 and 6 only positions whose DiagGroup holds a non-default value are
             ' written. In every other mode each position from 1 to NowCount is written.
-            If Valueinit.gGetPuzzl_GameMode = 5 Or Valueinit.gGetPuzzl_GameMode = 6 Then
+            If Valueinit.gGetPuzzl_GameMode = cQ9x9Connect4 Or Valueinit.gGetPuzzl_GameMode = cQ9x9Connect5 Then
                 writeFLG = False
                 If Valueinit.NPinfo(P_Count).DiagGroup <> Nothing Then
                     writeFLG = True
@@ -162,19 +162,19 @@ Partial Public Class Form1
 
         ' If no radio button is checked, the previous game mode is kept.
         If RadioButton1.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 0
+            Valueinit.gGetPuzzl_GameMode = cQ9x9
         ElseIf RadioButton2.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 1
+            Valueinit.gGetPuzzl_GameMode = cQ9x9Diagonal
         ElseIf RadioButton3.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 2
+            Valueinit.gGetPuzzl_GameMode = cQ16x16
         ElseIf RadioButton4.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 3
+            Valueinit.gGetPuzzl_GameMode = cQ16x16Diagonal
         ElseIf RadioButton5.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 4
+            Valueinit.gGetPuzzl_GameMode = cQ25x25
         ElseIf RadioButton6.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 5
+            Valueinit.gGetPuzzl_GameMode = cQ9x9Connect4
         ElseIf RadioButton7.Checked = True Then
-            Valueinit.gGetPuzzl_GameMode = 6
+            Valueinit.gGetPuzzl_GameMode = cQ9x9Connect5
         End If
 
         ' A blank or whitespace-only name leaves the previous copy untouched.
@@ -241,7 +241,7 @@ Partial Public Class Form1
             UpButton = 1
         End If
         ' Modes 5 and 6 use their own hit test.
-        If Valueinit.gGetPuzzl_GameMode = 5 Or Valueinit.gGetPuzzl_GameMode = 6 Then
+        If Valueinit.gGetPuzzl_GameMode = cQ9x9Connect4 Or Valueinit.gGetPuzzl_GameMode = cQ9x9Connect5 Then
             NpClickPosGetConnect(IMG_X, IMG_Y, UpButton)
         Else
             NpClickPosGet(IMG_X, IMG_Y, UpButton)
@@ -684,25 +684,25 @@ Partial Public Class Form1
             ' The list shows modes 0–6 as a size plus a "○" variant flag. Modes 5 and 6 are 9x9
             ' with a group count in brackets.
             Select Case GameMode
-                Case 0
+                Case cQ9x9
                     strMondaiLevel = "9x9"
                     strDiagonal = ""
-                Case 1
+                Case cQ9x9Diagonal
                     strMondaiLevel = "9x9"
                     strDiagonal = "○"
-                Case 2
+                Case cQ16x16
                     strMondaiLevel = "16x16"
                     strDiagonal = ""
-                Case 3
+                Case cQ16x16Diagonal
                     strMondaiLevel = "16x16"
                     strDiagonal = "○"
-                Case 4
+                Case cQ25x25
                     strMondaiLevel = "25x25"
                     strDiagonal = ""
-                Case 5
+                Case cQ9x9Connect4
                     strMondaiLevel = "9x9 (4)"
                     strDiagonal = ""
-                Case 6
+                Case cQ9x9Connect5
                     strMondaiLevel = "9x9 (5)"
                     strDiagonal = ""
             End Select
@@ -1047,9 +1047,9 @@ Partial Public Class Form1
         Dim hintType As String = Nothing
 
         Select Case gGetPuzzl_GameMode
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 Hint16x16(parentNo, childNo, hintType)
-            Case 4
+            Case cQ25x25
                 Hint25x25(parentNo, childNo, hintType)
         End Select
         If parentNo = 0 Or childNo = 0 Then

@@ -42,22 +42,22 @@ Partial Public Class Form1
 
         Select Case gGetPuzzl_GameMode
 
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 GrpCoordinate9()
                 Disp9x9RectN()
                 Disp9x9LineN()
                 DispQST16(9)
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 GrpCoordinate16()
                 Disp16x16RectN()
                 Disp16x16LineN()
                 DispQST16(16)
-            Case 4    '25x25
+            Case cQ25x25    '25x25
                 GrpCoordinate25()
                 Disp25x25RectN()
                 Disp25x25LineN()
                 DispQST16(25)
-            Case 5    'ｺﾈｸﾄ4
+            Case cQ9x9Connect4    'ｺﾈｸﾄ4
                 GrpCoordinate9Connect4()
                 Disp9x9RectConnect4()
                 Disp9x9LineConnect4()
@@ -70,7 +70,7 @@ Partial Public Class Form1
                 gDispX2 = NPinfo(209).ShowX + NPinfo(209).ShowWidth
                 gDispY1 = NPinfo(1).ShowY
                 gDispY2 = NPinfo(381).ShowY + NPinfo(381).ShowHeight
-            Case 6      'コネクト5
+            Case cQ9x9Connect5      'コネクト5
                 GrpCoordinate9Connect5()
                 Disp9x9RectConnect5()
                 Disp9x9LineConnect5()
@@ -114,24 +114,24 @@ Partial Public Class Form1
         PuzzleClear()
         Select Case gGetPuzzl_GameMode
 
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 Disp9x9RectN()
                 Disp9x9LineN()
                 DispQST16(9)
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 Disp16x16RectN()
                 Disp16x16LineN()
                 DispQST16(16)
-            Case 4    '25x25
+            Case cQ25x25    '25x25
                 Disp25x25RectN()
                 Disp25x25LineN()
                 DispQST16(25)
-            Case 5    'ｺﾈｸﾄ4
+            Case cQ9x9Connect4    'ｺﾈｸﾄ4
                 Disp9x9RectConnect4()
                 Disp9x9LineConnect4()
                 Disp9x9LineBConnect4()           '（９正方形枠）
                 DispQST16Connect()
-            Case 6      'コネクト5
+            Case cQ9x9Connect5      'コネクト5
                 Disp9x9RectConnect5()
                 Disp9x9LineConnect5()
                 Disp9x9LineBConnect5()           '（９正方形枠）
@@ -143,18 +143,18 @@ Partial Public Class Form1
         ' This skips while PanelMake is rebuilding and before the first build completes.
         If _TblSetOK = False Then Exit Sub
         Select Case gGetPuzzl_GameMode
-            Case 0
+            Case cQ9x9
 
-            Case 1
-
-
-            Case 2
+            Case cQ9x9Diagonal
 
 
-            Case 3
+            Case cQ16x16
 
 
-            Case 4
+            Case cQ16x16Diagonal
+
+
+            Case cQ25x25
 
 
 

@@ -199,8 +199,8 @@ Module GameStart
         Wd = 36
 
         '初期値設定
-        NPinfo(1).ShowX = 10 '表示X座標
-        NPinfo(1).ShowY = 10 '表示Y座標
+        NPinfo(1).ShowX = cGRPBaseX '表示X座標
+        NPinfo(1).ShowY = cGRPBaseY '表示Y座標
         NPinfo(1).ShowWidth = Wd
         NPinfo(1).ShowHeight = Hei
 
@@ -391,8 +391,8 @@ Module GameStart
         Wd = 36
 
         '初期値設定
-        NPinfo(1).ShowX = 10 '表示X座標
-        NPinfo(1).ShowY = 10 '表示Y座標
+        NPinfo(1).ShowX = cGRPBaseX '表示X座標
+        NPinfo(1).ShowY = cGRPBaseY '表示Y座標
         NPinfo(1).ShowWidth = Wd
         NPinfo(1).ShowHeight = Hei
 
@@ -571,8 +571,8 @@ Module GameStart
         Hei = 45
 
         '■初期値設定
-        NPinfo(1).ShowX = 10   '■表示X座標
-        NPinfo(1).ShowY = 10   '■表示Y座標
+        NPinfo(1).ShowX = cGRPBaseX   '■表示X座標
+        NPinfo(1).ShowY = cGRPBaseY   '■表示Y座標
         NPinfo(1).ShowWidth = Wd '■表示幅
         NPinfo(1).ShowHeight = Hei   '■表示高さ
 
@@ -748,7 +748,7 @@ Module GameStart
         ' The width must match the layout routines: 45 for modes 0 and 1, 36 for the linked
         ' boards. Example at 45: slot 6 is at (30,15).
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 bW = 45
             Case Else
                 bW = 36
@@ -995,8 +995,8 @@ Module GameStart
         bH = 30
 
         '●初期値設定
-        NPinfo(1).ShowX = 10   '表示X座標
-        NPinfo(1).ShowY = 10   '表示Y座標
+        NPinfo(1).ShowX = cGRPBaseX   '表示X座標
+        NPinfo(1).ShowY = cGRPBaseY   '表示Y座標
         NPinfo(1).ShowWidth = bW  '表示幅
         NPinfo(1).ShowHeight = bH   '表示高さ
 
@@ -1214,8 +1214,8 @@ Module GameStart
         bW = 48
         bH = 48
         '●初期値設定
-        NPinfo(1).ShowX = 10   '表示X座標
-        NPinfo(1).ShowY = 10   '表示Y座標
+        NPinfo(1).ShowX = cGRPBaseX   '表示X座標
+        NPinfo(1).ShowY = cGRPBaseY   '表示Y座標
         NPinfo(1).ShowWidth = bW  '表示幅
         NPinfo(1).ShowHeight = bH   '表示高さ
 
@@ -1401,22 +1401,22 @@ Module GameStart
         Dim childMax As Integer = 0
 
         Select Case gGetPuzzl_GameMode
-            Case 0
+            Case cQ9x9
                 tblMax = 81
                 childMax = 9
-            Case 1
+            Case cQ9x9Diagonal
                 tblMax = 81
                 childMax = 9
-            Case 2
+            Case cQ16x16
                 tblMax = 256
                 childMax = 16
-            Case 3
+            Case cQ16x16Diagonal
                 tblMax = 256
                 childMax = 16
-            Case 4
+            Case cQ25x25
                 tblMax = 625
                 childMax = 25
-            Case 5, 6
+            Case cQ9x9Connect4, cQ9x9Connect5
                 tblMax = 625
                 childMax = 9
         End Select
@@ -1443,7 +1443,7 @@ Module GameStart
         ' Mode 5 matches the four-grid diamond of GrpCoordinate9Connect4. The other branch matches
         ' the five-grid layout of GrpCoordinate9Connect5, where grid 3 in the centre shares a
         ' corner box with each of the other four.
-        If gGetPuzzl_GameMode = 5 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Then
             Select Case TargetDiag
                 Case 1
                     If TargetPanel = 7 Then wkConectadr = TargetNo + 52
@@ -1528,7 +1528,7 @@ Module GameStart
         ' Linked boards repeat box numbers and row/column numbers 1..9 in every grid, so the
         ' single-grid scan below would mix grids. They take the per-grid scan, which also filters
         ' on DiagGroup.
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
             Call HanteiMainAllSetConnect()
             Exit Sub
         End If
@@ -1546,7 +1546,7 @@ Module GameStart
                 Call HanteiMainAllSetGroup(tblMax, dummyNo)  'ソドクグループ探索
                 Call HanteiMainAllSetX(tblMax, dummyNo)      'タテグループ探索
                 Call HanteiMainAllSetY(tblMax, dummyNo)      'ヨコグループ探索
-                If (gGetPuzzl_GameMode = 1 Or gGetPuzzl_GameMode = 3) And NPinfo(dummyNo).DiagGroup <> 0 Then
+                If (gGetPuzzl_GameMode = cQ9x9Diagonal Or gGetPuzzl_GameMode = cQ16x16Diagonal) And NPinfo(dummyNo).DiagGroup <> 0 Then
                     Call HanteiMainAllSetDiagonal(tblMax, dummyNo)      '斜めグループ探索
                 End If
             End If
@@ -1791,11 +1791,11 @@ Module GameStart
 
 
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 modeNo = 0
-            Case 2, 3, 5, 6
+            Case cQ16x16, cQ16x16Diagonal, cQ9x9Connect4, cQ9x9Connect5
                 modeNo = 1
-            Case 4
+            Case cQ25x25
                 modeNo = 2
         End Select
 
@@ -2160,7 +2160,7 @@ Module GameStart
             Return False
         End If
         Select Case gGetPuzzl_GameMode
-            Case 5  '連結４
+            Case cQ9x9Connect4  '連結４
                 wkFLG = True
                 ' Mode 5 drops grid 2 box 3, grid 3 box 1 and grid 4 boxes 1 and 3. These are the
                 ' twins of grid 1 boxes 7 and 9, grid 2 box 9 and grid 3 box 7, which are the
@@ -2169,7 +2169,7 @@ Module GameStart
                 If targetDiagNo = 3 And targetPanelNo = 1 Then wkFLG = False
                 If targetDiagNo = 4 And targetPanelNo = 1 Then wkFLG = False
                 If targetDiagNo = 4 And targetPanelNo = 3 Then wkFLG = False
-            Case 6  '連結５
+            Case cQ9x9Connect5  '連結５
                 wkFLG = True
                 ' Mode 6 drops the outer grids' copies (grid 1 box 9, grid 2 box 7, grid 4 box 3,
                 ' grid 5 box 1), so the centre grid 3 copies are counted.
@@ -2193,11 +2193,11 @@ Module GameStart
         Dim dummyNo As Integer = 0
 
         childMax = retChildMax()
-        If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then childMax = 25
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then childMax = 25
 
         wkNo = 0
         For dummyNo = 1 To (childMax * childMax)
-            If gGetPuzzl_GameMode = 5 Or gGetPuzzl_GameMode = 6 Then
+            If gGetPuzzl_GameMode = cQ9x9Connect4 Or gGetPuzzl_GameMode = cQ9x9Connect5 Then
                 If PanelConnectCheck(dummyNo) Then
                     If NPinfo(dummyNo).PanelNo <> 0 Then wkNo = wkNo + 1
                 End If
@@ -2237,16 +2237,16 @@ Module GameStart
         gDispY1 = 9999
         gDispY2 = 0
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 tblMax = 81
                 childMax = 9
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 tblMax = 256
                 childMax = 16
-            Case 4
+            Case cQ25x25
                 tblMax = 625
                 childMax = 25
-            Case 5, 6
+            Case cQ9x9Connect4, cQ9x9Connect5
                 tblMax = 625
                 childMax = 9
         End Select
@@ -2366,32 +2366,32 @@ Module GameStart
         gDispY1 = 9999
         gDispY2 = 0
         Select Case gGetPuzzl_GameMode
-            Case 0, 1
+            Case cQ9x9, cQ9x9Diagonal
                 tblMax = 81
                 childMax = 9
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 tblMax = 256
                 childMax = 16
-            Case 4
+            Case cQ25x25
                 tblMax = 625
                 childMax = 25
-            Case 5, 6
+            Case cQ9x9Connect4, cQ9x9Connect5
                 tblMax = 625
                 childMax = 9
         End Select
 
         Select Case gameLoadType
-            Case 0 'データ編集
+            Case cLoadFirst 'データ編集
                 typeSQL = "MARK = 4 "
-            Case 1 '解答時の１つめ
+            Case cLoadLastSave '解答時の１つめ
                 typeSQL = "MARK = 0 "
-            Case 2 '解答時２つめ
+            Case cLoadMark1 '解答時２つめ
                 typeSQL = "MARK = 1 "
-            Case 3 '解答時３つめ
+            Case cLoadMark2 '解答時３つめ
                 typeSQL = "MARK = 2 "
-            Case 4 '解答時４つめ
+            Case cLoadMark3 '解答時４つめ
                 typeSQL = "MARK = 3 "
-            Case 5 'メモ
+            Case cLoadAns 'メモ
                 typeSQL = "MARK = 5 "
         End Select
 
@@ -2563,11 +2563,11 @@ Module GameStart
     Public Function retChildMax() As Integer
         Dim retNo As Integer
         Select Case gGetPuzzl_GameMode
-            Case 0, 1, 5, 6
+            Case cQ9x9, cQ9x9Diagonal, cQ9x9Connect4, cQ9x9Connect5
                 retNo = 9
-            Case 2, 3
+            Case cQ16x16, cQ16x16Diagonal
                 retNo = 16
-            Case 4
+            Case cQ25x25
                 retNo = 25
         End Select
         Return retNo
@@ -2950,9 +2950,9 @@ Module GameStart
                 maxNo = 9
             Case 2 To 3
                 maxNo = 16
-            Case 4
+            Case cQ25x25
                 maxNo = 25
-            Case 5, 6
+            Case cQ9x9Connect4, cQ9x9Connect5
                 ' Both linked layouts span 21 text rows: 9 rows, a 3-row overlap, then 9 more.
                 maxNo = 21
         End Select
@@ -2984,11 +2984,11 @@ Module GameStart
         Dim wk_Tmp As Integer
         Dim sStr As String = Nothing
 
-        If gGetPuzzl_GameMode = 5 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect4 Then
             tmpS = ExportSave_TblConnect4(lineCnt)
             Return tmpS
         End If
-        If gGetPuzzl_GameMode = 6 Then
+        If gGetPuzzl_GameMode = cQ9x9Connect5 Then
             tmpS = ExportSave_TblConnect5(lineCnt)
             Return tmpS
         End If

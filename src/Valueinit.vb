@@ -7,10 +7,6 @@ Module Valueinit
 
     Public Const cQ9x9 = 0
     Public Const cQ9x9Diagonal = 1
-    ''' <summary>
-    ''' Form1 tests gGetPuzzl_GameMode against the literals 5 and 6, not these names. Renumbering
-    ''' these constants does not change that code.
-    ''' </summary>
     Public Const cQ9x9Connect4 = 5
     Public Const cQ9x9Connect5 = 6
     Public Const cQ16x16 = 2
