@@ -2578,7 +2578,7 @@ Module GameStart
     ''' parentNo is the cell index and sendChild the digit. When nothing is found, all three
     ''' arguments keep their incoming values. ShowFLG must already be current, as set by HanteiMain.
     ''' </summary>
-    Public Sub Hint16x16(ByRef parentNo As Integer, ByRef sendChild As Integer, ByRef sendB As String)
+    Public Sub Hint16x16(ByRef parentNo As Integer, ByRef sendChild As Integer, ByRef hintType As String)
         Dim newSTR As String = Nothing
         Dim Bchk As Boolean = False
         Dim i As Integer = 0
@@ -2612,7 +2612,7 @@ Module GameStart
         '■一個しか入らないインテントを反映して終了
         If Bchk = True Then
             sendChild = wk_sendChild
-            sendB = "One"
+            hintType = "One"
             Exit Sub
         End If
         '■群内にあたる枠を選択 まずは枠者未定者を１（既存者は０）
@@ -2665,7 +2665,7 @@ Module GameStart
                     End If
                 End If
             Next k
-            sendB = "G"
+            hintType = "G"
             Exit Sub
         End If
 
@@ -2710,7 +2710,7 @@ Module GameStart
                     End If
                 End If
             Next k
-            sendB = "Y"
+            hintType = "Y"
             Exit Sub
         End If
         '■列にあたる枠を選択 まずは枠者未定者を１（既存者は０）
@@ -2753,7 +2753,7 @@ Module GameStart
                     End If
                 End If
             Next k
-            sendB = "T"
+            hintType = "T"
         End If
 
     End Sub
@@ -2761,7 +2761,7 @@ Module GameStart
     ''' Same search as Hint16x16 on the 625-cell board with 25 candidates. Column i consists of
     ''' cells i, i+25, ..., i+600.
     ''' </summary>
-    Public Sub Hint25x25(ByRef parentNo As Integer, ByRef sendChild As Integer, ByRef sendB As String)
+    Public Sub Hint25x25(ByRef parentNo As Integer, ByRef sendChild As Integer, ByRef hintType As String)
         Dim newSTR As String = Nothing
         Dim Bchk As Boolean = False
         Dim i As Integer = 0
@@ -2795,7 +2795,7 @@ Module GameStart
         '■一個しか入らないインテントを反映して終了
         If Bchk = True Then
             sendChild = wk_sendChild
-            sendB = "One"
+            hintType = "One"
             Exit Sub
         End If
         '■群内にあたる枠を選択 まずは枠者未定者を１（既存者は０）
@@ -2844,7 +2844,7 @@ Module GameStart
                     End If
                 End If
             Next k
-            sendB = "G"
+            hintType = "G"
             Exit Sub
         End If
 
@@ -2888,7 +2888,7 @@ Module GameStart
                     End If
                 End If
             Next k
-            sendB = "Y"
+            hintType = "Y"
             Exit Sub
         End If
         '■列にあたる枠を選択 まずは枠者未定者を１（既存者は０）
@@ -2930,7 +2930,7 @@ Module GameStart
                     End If
                 End If
             Next k
-            sendB = "T"
+            hintType = "T"
         End If
 
     End Sub
@@ -2946,9 +2946,9 @@ Module GameStart
         dummyNo = 0
         maxNo = 0
         Select Case gGetPuzzl_GameMode
-            Case 0 To 1
+            Case cQ9x9, cQ9x9Diagonal
                 maxNo = 9
-            Case 2 To 3
+            Case cQ16x16, cQ16x16Diagonal
                 maxNo = 16
             Case cQ25x25
                 maxNo = 25
@@ -2985,12 +2985,10 @@ Module GameStart
         Dim sStr As String = Nothing
 
         If gGetPuzzl_GameMode = cQ9x9Connect4 Then
-            tmpS = ExportSave_TblConnect4(lineCnt)
-            Return tmpS
+            Return ExportSave_TblConnect4(lineCnt)
         End If
         If gGetPuzzl_GameMode = cQ9x9Connect5 Then
-            tmpS = ExportSave_TblConnect5(lineCnt)
-            Return tmpS
+            Return ExportSave_TblConnect5(lineCnt)
         End If
 
         splitNo = 0
