@@ -15,14 +15,14 @@ Partial Public Class Form1
         Dim P_Count As Integer = 0
         Dim npKey As String
         Dim ChildCount As Integer
-        Dim NowCount As Integer
+        Dim tblMax As Integer
         Dim ChildSHOW As String
         Dim ChildSHOW2 As String
         Dim Strsql As String
         Dim cmd As OleDbCommand
 
         npKey = Nothing
-        NowCount = 0
+        tblMax = 0
         ChildSHOW = Nothing
         ChildSHOW2 = Nothing
         Strsql = Nothing
@@ -39,18 +39,18 @@ Partial Public Class Form1
         ' whatever GameStart.retChildMax returned. Other modes scan ChildMax squared, e.g. 16
         ' gives 256 positions.
         If Valueinit.gGetPuzzl_GameMode = cQ9x9Connect4 Or Valueinit.gGetPuzzl_GameMode = cQ9x9Connect5 Then
-            NowCount = 25 * 25
+            tblMax = 25 * 25
             ChildMax = 9
         Else
-            NowCount = ChildMax * ChildMax
+            tblMax = ChildMax * ChildMax
         End If
 
         Dim writeFLG As Boolean = False
 
-        For P_Count = 1 To NowCount
+        For P_Count = 1 To tblMax
             writeFLG = True
             ' In modes 5 and 6 only positions whose DiagGroup holds a non-default value are
-            ' written. In every other mode each position from 1 to NowCount is written.
+            ' written. In every other mode each position from 1 to tblMax is written.
             If Valueinit.gGetPuzzl_GameMode = cQ9x9Connect4 Or Valueinit.gGetPuzzl_GameMode = cQ9x9Connect5 Then
                 writeFLG = False
                 If Valueinit.NPinfo(P_Count).DiagGroup <> Nothing Then
