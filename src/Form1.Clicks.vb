@@ -8,15 +8,15 @@ Partial Public Class Form1
     ''' </summary>
     Private Function SuppWindowMark(childNo As Integer) As Integer
         Dim ret As Integer = 0
-        Dim sX, sY, dx1, dx2, dx2b, w, h As Integer
+        Dim sX, sY, dx1, dy, dx2, w, h As Integer
         Dim g As Graphics
         sX = gSuppTBL(childNo).ShowX + gSuppDispX
         sY = gSuppTBL(childNo).ShowY + gSuppDispY
         w = gSuppTBL(childNo).ShowWidth
         h = gSuppTBL(childNo).ShowHeight
         dx1 = 0
+        dy = 0
         dx2 = 0
-        dx2b = 0
         g = picQst.CreateGraphics
         If rbtMarkMaru.Checked = True Then
             ret = 1
@@ -24,20 +24,20 @@ Partial Public Class Form1
             dx1 = sX + 5
             w = w - 5
             h = h - 5
-            dx2 = sY + 2
+            dy = sY + 2
             '赤丸を書く
-            g.DrawEllipse(Pens.Red, dx1, dx2, w, h)
+            g.DrawEllipse(Pens.Red, dx1, dy, w, h)
         Else
             ret = 2
             '上側•位置計算
-            dx2 = Int(h / 3) + sY
+            dy = Int(h / 3) + sY
             dx1 = sX + 10
-            dx2b = sX + w - 5
+            dx2 = sX + w - 5
             '横線を書く
-            g.DrawLine(Pens.Red, dx1, dx2, dx2b, dx2)
+            g.DrawLine(Pens.Red, dx1, dy, dx2, dy)
             '下側•位置計算
-            dx2 = (Int(h / 3)) * 2 + sY
-            g.DrawLine(Pens.Red, dx1, dx2, dx2b, dx2)
+            dy = (Int(h / 3)) * 2 + sY
+            g.DrawLine(Pens.Red, dx1, dy, dx2, dy)
         End If
         g.Dispose()
         Return ret

@@ -558,32 +558,31 @@ nextLine2:
 
     ''' <summary>
     ''' Draws a red rectangle inset in the cell on imgPuzz. retChildMax 16 picks the 16x16 insets
-    ''' and every other value the Else set. The names do not match their axis: YHeightAdj moves x,
-    ''' XwidthAdjS moves y, and YHightAdjSY shrinks the width. Example with 16: a 30x30 cell at
-    ''' (100, 50) gives a rectangle at (101, 51), 28 wide and 25 high.
+    ''' and every other value the Else set. Example with 16: a 30x30 cell at (100, 50) gives a
+    ''' rectangle at (101, 51), 28 wide and 25 high.
     ''' </summary>
     Public Sub DrawNoQSTRectangle(ByVal DspX As Integer, ByVal DspY As Integer, _
                                 ByVal intWidth As Integer, _
                                 ByVal intHeight As Integer)
         Dim dspGra As Graphics = Graphics.FromImage(imgPuzz)
-        Dim YHightAdjS As Integer = 0
+        Dim YHeightAdjS As Integer = 0
 
-        Dim YHightAdjSY As Integer = 0 '3-7
-        Dim YHeightAdj, XwidthAdjS As Integer
-        YHeightAdj = 0 : XwidthAdjS = 0
+        Dim XwidthAdjS As Integer = 0 '3-7
+        Dim XwidthAdj, YHeightAdj As Integer
+        XwidthAdj = 0 : YHeightAdj = 0
         If retChildMax() = 16 Then
-            YHightAdjS = 5
-            YHightAdjSY = 2
-            YHeightAdj = 1
-            XwidthAdjS = 1
-        Else
+            YHeightAdjS = 5
             XwidthAdjS = 2
-            YHightAdjS = 4
+            XwidthAdj = 1
+            YHeightAdj = 1
+        Else
             YHeightAdj = 2
-            YHightAdjSY = 5
+            YHeightAdjS = 4
+            XwidthAdj = 2
+            XwidthAdjS = 5
         End If
-        dspGra.DrawRectangle(Pens.Red, DspX + YHeightAdj, DspY + XwidthAdjS, _
-                        intWidth - YHightAdjSY, intHeight - YHightAdjS)
+        dspGra.DrawRectangle(Pens.Red, DspX + XwidthAdj, DspY + YHeightAdj, _
+                        intWidth - XwidthAdjS, intHeight - YHeightAdjS)
         dspGra.Dispose()
         Exit Sub
     End Sub
