@@ -7,8 +7,12 @@ Public Class FileTests
 
     Private Shared ReadOnly ShiftJis As Encoding = Encoding.GetEncoding("Shift_JIS")
 
+    ''' <summary>
+    ''' A new text file in a folder of the tests' own. Mono's file dialog shows the folder that it last
+    ''' used, and can hang when it is closed while it draws a picture file of that folder.
+    ''' </summary>
     Private Shared Function TempFile(ByVal ParamArray lines() As String) As String
-        Dim name As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        Dim name As String = Path.Combine(Directory.CreateDirectory(Path.Combine(AppDir, "files")).FullName, Guid.NewGuid().ToString("N") & ".txt")
         If lines.Length > 0 Then File.WriteAllLines(name, lines, ShiftJis)
         Return name
     End Function

@@ -20,11 +20,16 @@ Public MustInherit Class ProgramTest
     Protected ReadOnly Messages As New List(Of String)
     Private ReadOnly answers As New Queue(Of Object)
     Private WithEvents dialogTimer As New Timer With {.Interval = 50}
+    Private unansweredSince As Date?
+    ''' <summary>What went wrong on the window's thread, and dialogs that had no answer.</summary>
+    Private ReadOnly faults As New List(Of String)
 
     Protected Sub New()
         File.Delete(Path.Combine(AppDir, "evtalin.mdb"))
         Execute(File.ReadAllText(Path.Combine(AppDir, "evtalin.sql")))
+        AddHandler Application.ThreadException, AddressOf Fault
         F = StartProgram()
+        dialogTimer.Start()
     End Sub
 
     ''' <summary>What NphClass.Main does, with the window shown.</summary>
@@ -39,7 +44,13 @@ Public MustInherit Class ProgramTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogTimer.Dispose()
+        RemoveHandler Application.ThreadException, AddressOf Fault
         F.Dispose()
+        Assert.Empty(faults)
+    End Sub
+
+    Private Sub Fault(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        faults.Add(e.Exception.ToString())
     End Sub
 
     Protected Shared Sub Execute(ByVal sql As String)
@@ -68,29 +79,39 @@ Public MustInherit Class ProgramTest
     ''' </summary>
     Protected Sub Answer(ByVal reply As Object)
         answers.Enqueue(reply)
-        dialogTimer.Start()
     End Sub
 
+    ''' <summary>
+    ''' The newest shown dialog gets the next answer; a closed one may stay among the open forms,
+    ''' hidden, to be shown again. A dialog left with no answer for 30 s is cancelled, and the test
+    ''' fails.
+    ''' </summary>
     Private Sub dialogTimer_Tick(sender As Object, e As EventArgs) Handles dialogTimer.Tick
-        For Each open As Form In Application.OpenForms
-            If open Is F OrElse answers.Count = 0 Then Continue For
-            Dim reply As Object = answers.Dequeue()
-            Dim text As FieldInfo = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            If text IsNot Nothing Then
-                Messages.Add(CStr(text.GetValue(open)))
-                open.DialogResult = CType(reply, DialogResult)
-            ElseIf reply Is Nothing Then
+        Dim open As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o IsNot F AndAlso o.Visible)
+        If open Is Nothing OrElse answers.Count > 0 Then unansweredSince = Nothing
+        If open Is Nothing Then Return
+        If answers.Count = 0 Then
+            If unansweredSince Is Nothing Then unansweredSince = Date.Now
+            If Date.Now - unansweredSince.Value > TimeSpan.FromSeconds(30) Then
+                faults.Add("A dialog had no answer: " & open.Text)
                 open.DialogResult = DialogResult.Cancel
-            Else
-                ' The file name box is the dialog's last plain combo box.
-                open.Controls.Cast(Of Control)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = CStr(reply)
-                For Each c As Control In open.Controls
-                    If TypeOf c Is Button AndAlso (c.Text = "Open" Or c.Text = "Save") Then CType(c, Button).PerformClick()
-                Next
             End If
-            Exit For
-        Next
-        If answers.Count = 0 Then dialogTimer.Stop()
+            Return
+        End If
+        Dim reply As Object = answers.Dequeue()
+        Dim text As FieldInfo = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If text IsNot Nothing Then
+            Messages.Add(CStr(text.GetValue(open)))
+            open.DialogResult = CType(reply, DialogResult)
+        ElseIf reply Is Nothing Then
+            open.DialogResult = DialogResult.Cancel
+        Else
+            ' The file name box is the dialog's last plain combo box.
+            open.Controls.Cast(Of Control)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = CStr(reply)
+            For Each c As Control In open.Controls
+                If TypeOf c Is Button AndAlso (c.Text = "Open" Or c.Text = "Save") Then CType(c, Button).PerformClick()
+            Next
+        End If
     End Sub
 
     Protected Shared Sub Raise(ByVal target As Control, ByVal name As String, ByVal args As EventArgs)

@@ -31,10 +31,20 @@ Public Class MenuTests
         Assert.True(F.GroupBoxEditDelete.Visible And Not F.GroupBoxAns.Visible)
     End Sub
 
-    ''' <summary>The program as its users start it, in its own process on the test display.</summary>
+    ''' <summary>
+    ''' The program as its users start it, in its own process on the test display, once its menu or
+    ''' its message's OK button shows (for up to a minute).
+    ''' </summary>
     Private Shared Function Launch() As Process
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDir, "EvtaLin.exe") & """") With {.UseShellExecute = False})
-        Threading.Thread.Sleep(6000)
+        For tries As Integer = 1 To 120
+            Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^(MenuStrip1|OK)$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            search.StandardOutput.ReadToEnd()
+            search.WaitForExit()
+            If search.ExitCode = 0 Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Threading.Thread.Sleep(1000)
         Return p
     End Function
 
@@ -51,9 +61,13 @@ Public Class MenuTests
     Public Sub FileExitEndsTheProgram()
         F.Hide()
         Dim program As Process = Launch()
-        Assert.False(program.HasExited)
-        Keys("alt+f", "x")
-        Assert.True(program.WaitForExit(15000))
+        Try
+            Assert.False(program.HasExited)
+            Keys("alt+f", "x")
+            Assert.True(program.WaitForExit(15000))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
     End Sub
 
     <Fact>
@@ -61,8 +75,12 @@ Public Class MenuTests
         F.Hide()
         File.Delete(Path.Combine(AppDir, "evtalin.mdb"))
         Dim program As Process = Launch()
-        Assert.False(program.HasExited)             ' its message waits for the user
-        Keys("Return")
-        Assert.True(program.WaitForExit(15000))
+        Try
+            Assert.False(program.HasExited)             ' its message waits for the user
+            Keys("Return")
+            Assert.True(program.WaitForExit(15000))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
     End Sub
 End Class
