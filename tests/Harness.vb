@@ -88,8 +88,10 @@ Public MustInherit Class ProgramTest
     ''' </summary>
     Private Sub dialogTimer_Tick(sender As Object, e As EventArgs) Handles dialogTimer.Tick
         Dim open As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o IsNot F AndAlso o.Visible)
-        If open Is Nothing OrElse answers.Count > 0 Then unansweredSince = Nothing
-        If open Is Nothing Then Return
+        If open Is Nothing Then
+            unansweredSince = Nothing
+            Return
+        End If
         If answers.Count = 0 Then
             If unansweredSince Is Nothing Then unansweredSince = Date.Now
             If Date.Now - unansweredSince.Value > TimeSpan.FromSeconds(30) Then
