@@ -32,21 +32,27 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
-    ''' The program as its users start it, in its own process on the test display, once its menu or
-    ''' its message's OK button shows (for up to a minute).
+    ''' The program as its users start it, in its own process on the test display: once its menu or
+    ''' its message's OK button shows (for up to a minute), it is running, and the keys typed end it.
     ''' </summary>
-    Private Shared Function Launch() As Process
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDir, "EvtaLin.exe") & """") With {.UseShellExecute = False})
-        For tries As Integer = 1 To 120
-            Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^(MenuStrip1|OK)$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            search.StandardOutput.ReadToEnd()
-            search.WaitForExit()
-            If search.ExitCode = 0 Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Threading.Thread.Sleep(1000)
-        Return p
-    End Function
+    Private Shared Sub TypedKeysEndTheProgram(ByVal ParamArray typed() As String)
+        Dim program As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDir, "EvtaLin.exe") & """") With {.UseShellExecute = False})
+        Try
+            For tries As Integer = 1 To 120
+                Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^(MenuStrip1|OK)$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                search.StandardOutput.ReadToEnd()
+                search.WaitForExit()
+                If search.ExitCode = 0 Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Threading.Thread.Sleep(1000)
+            Assert.False(program.HasExited)
+            Keys(typed)
+            Assert.True(program.WaitForExit(15000))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
+    End Sub
 
     ''' <summary>Keys typed into the window in the middle of the screen, where the program opens.</summary>
     Private Shared Sub Keys(ByVal ParamArray keys() As String)
@@ -60,27 +66,13 @@ Public Class MenuTests
     <Fact>
     Public Sub FileExitEndsTheProgram()
         F.Hide()
-        Dim program As Process = Launch()
-        Try
-            Assert.False(program.HasExited)
-            Keys("alt+f", "x")
-            Assert.True(program.WaitForExit(15000))
-        Finally
-            If Not program.HasExited Then program.Kill()
-        End Try
+        TypedKeysEndTheProgram("alt+f", "x")
     End Sub
 
     <Fact>
     Public Sub WithoutTheDatabaseTheProgramSaysSoAndStops()
         F.Hide()
         File.Delete(Path.Combine(AppDir, "evtalin.mdb"))
-        Dim program As Process = Launch()
-        Try
-            Assert.False(program.HasExited)             ' its message waits for the user
-            Keys("Return")
-            Assert.True(program.WaitForExit(15000))
-        Finally
-            If Not program.HasExited Then program.Kill()
-        End Try
+        TypedKeysEndTheProgram("Return")            ' its message waits for the user
     End Sub
 End Class
